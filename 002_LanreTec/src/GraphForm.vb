@@ -48,6 +48,8 @@ Partial Friend NotInheritable Class GraphForm
 
         Try
             If Me.WindowState = FormWindowState.Minimized Then Exit Sub
+            ' Until DrawGraph has made a picture there is nothing to scroll.
+            If PicGraph.Image Is Nothing Then DrawGraph(Nothing, Nothing)
 
             If Not IsNothing(p_graph_old) Then
                 p_graph_old.Dispose()
@@ -169,7 +171,7 @@ Partial Friend NotInheritable Class GraphForm
 
             ' The upper end of the value range grows from 62 to 92 while the current heatsink
             ' value is above 52.
-            If ApplicationHost.GetCurrent().GetState().ActValue.T2_Heatsink > 52 Then
+            If ApplicationHost.GetCurrent().GetState().ActValue IsNot Nothing AndAlso ApplicationHost.GetCurrent().GetState().ActValue.T2_Heatsink > 52 Then
                 Pixel_Vert_Bot = 92
             Else
                 Pixel_Vert_Bot = 62
@@ -195,7 +197,7 @@ Partial Friend NotInheritable Class GraphForm
             New Point(0, -20), New Point(0, -30), New Point(0, -40), New Point(0, -50)}
             ' Maps the gridline values into pixel positions so each axis label sits on its line; X
             ' stays 0 because X is not scaled.
-            graphic.TransformPoints(Drawing2D.CoordinateSpace.Device, Drawing2D.CoordinateSpace.World, points)
+            graphic.Transform.TransformPoints(points)
 
             ' Half the label height is subtracted to centre the label on the line. Values above
             ' Pixel_Vert_Bot get a negative Y and fall outside the visible area.

@@ -19,6 +19,8 @@ Partial Public Class LanreTec
     Friend ModeActive As Boolean = False
     Private CycleCount As Integer
 
+    Friend serverint0 As OvenCommServer
+
     'Serial port log
     Friend Log As PortSession = New PortSession()
 
@@ -162,8 +164,8 @@ Partial Public Class LanreTec
         End If
 
         If My.Settings.ShowGraph Then 'Show tempgraph
-            My.Forms.ChartForm.Location = New Point(Location.X + Size.Width + 30, Location.Y + 30)
-            My.Forms.ChartForm.Show()
+            My.Forms.GraphForm.Location = New Point(Location.X + Size.Width + 30, Location.Y + 30)
+            My.Forms.GraphForm.Show()
         End If
 
         'Connect column port
@@ -192,7 +194,7 @@ Partial Public Class LanreTec
             Dim clntprov As New BinaryClientFormatterSinkProvider()
             Dim props As Hashtable = New Hashtable()
 
-            svrprov.TypeFilterLevel = System.Runtime.Serialization.Formatters.TypeFilterLevel.Low
+            svrprov.TypeFilterLevel = System.Runtime.Serialization.Formatters.TypeFilterLevel.Full
 
             props("port") = "1554"
             props("name") = "serverint0"
@@ -608,11 +610,11 @@ Partial Public Class LanreTec
         Dim lenqueue As Integer = DataQueue.Count
 
         'Get maximum displayable length of data queue
-        Dim maxdata As Size = My.Forms.ChartForm.MaximumSize
+        Dim maxdata As Size = My.Forms.GraphForm.MaximumSize
         If lenqueue > maxdata.Width Then
             DataQueue.Dequeue()
         End If
-        My.Forms.ChartForm.QueueCOMData()
+        My.Forms.GraphForm.DrawScrollingTrace()
 
         'Reset regulator values if not in expert mode
         If Not (ExtendedMode And My.Settings.ExpertMode) Then
@@ -829,7 +831,7 @@ Partial Public Class LanreTec
                 BottomLineLabel.Text = String.Empty
         End Select
 
-        My.Forms.ChartForm.ColGraphDraw(Nothing, Nothing)
+        My.Forms.GraphForm.DrawGraph(Nothing, Nothing)
     End Sub
 
     'Protect temp limits from being exceeded
@@ -959,13 +961,13 @@ Partial Public Class LanreTec
 
     Private Sub ShowGraphMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowGraphMenu.Click
         'Show tempgraph
-        My.Forms.ChartForm.Location = New Point(Location.X + Size.Width + 30, Location.Y + 30)
-        My.Forms.ChartForm.Show()
+        My.Forms.GraphForm.Location = New Point(Location.X + Size.Width + 30, Location.Y + 30)
+        My.Forms.GraphForm.Show()
     End Sub
 
     Private Sub SettingsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsMenu.Click
         'Open settings modally
-        My.Forms.OptionsDialog.ShowDialog()
+        My.Forms.OptionsForm.ShowDialog()
 
         DisplayTemps()
 
@@ -978,10 +980,10 @@ Partial Public Class LanreTec
 
     End Sub
     Private Sub TagEditorMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagEditorMenu.Click
-        My.Forms.DataDialog.ShowDialog()
+        My.Forms.dlgTagEditor.ShowDialog()
     End Sub
     Private Sub EditParametersMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditParametersMenu.Click
-        My.Forms.LogForm.Show()
+        My.Forms.ParameterForm.Show()
     End Sub
     Private Sub UpdateParametersMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateParametersMenu.Click
         Dim myStream As Stream = Nothing
@@ -1108,11 +1110,11 @@ Partial Public Class LanreTec
             End If
 
             'Update data on tag dialog
-            With My.Forms.DataDialog
-                .TagDateBox.Text = Format(CurrentData.TagMatchValue, "dd/MM/yyyy")
-                .ReadCountBox.Text = CStr(CurrentData.ReadCount)
-                .VersionBox.Text = CStr(CurrentData.Version)
-                .PairingDateBox.Text = Format(CurrentData.MaxValue, "dd/MM/yyyy")
+            With My.Forms.dlgTagEditor
+                .UniqueBox.Text = Format(CurrentData.TagMatchValue, "dd/MM/yyyy")
+                .ZaldadorIdBox.Text = CStr(CurrentData.ReadCount)
+                .DataVersionBox.Text = CStr(CurrentData.Version)
+                .ChecksumBox.Text = Format(CurrentData.MaxValue, "dd/MM/yyyy")
                 .PullDateBox.Text = CurrentData.Label
                 .InnerDiamBox.Text = CStr(CurrentData.Offset)
                 .OuterDiamBox.Text = CStr(CurrentData.Length / 1000)
@@ -1149,11 +1151,11 @@ Partial Public Class LanreTec
             ColumnMainStatusLabel.Text = "Column data error"
             ColumnDataStatusLabel.Text = "Column data error"
 
-            With My.Forms.DataDialog
-                .TagDateBox.Text = String.Empty
-                .ReadCountBox.Text = String.Empty
-                .VersionBox.Text = String.Empty
-                .PairingDateBox.Text = String.Empty
+            With My.Forms.dlgTagEditor
+                .UniqueBox.Text = String.Empty
+                .ZaldadorIdBox.Text = String.Empty
+                .DataVersionBox.Text = String.Empty
+                .ChecksumBox.Text = String.Empty
                 .PullDateBox.Text = String.Empty
                 .InnerDiamBox.Text = String.Empty
                 .OuterDiamBox.Text = String.Empty

@@ -125,7 +125,7 @@ Partial Friend NotInheritable Class OvenCommServer
 
 #Region "ICOServer - Implemented: State Information for Controller"
 
-    Friend ReadOnly Property Connected As Boolean
+    Friend ReadOnly Property Connected As Boolean Implements ICOLib.ICOServer.Connected
         Get
             ' Every read queues a log entry, so a client that polls this property adds one entry
             ' per poll.
@@ -134,7 +134,7 @@ Partial Friend NotInheritable Class OvenCommServer
         End Get
     End Property
 
-    Friend Property LockUI As Boolean
+    Friend Property LockUI As Boolean Implements ICOLib.ICOServer.LockUI
         Get
             Return _LockUi
         End Get
@@ -146,14 +146,14 @@ Partial Friend NotInheritable Class OvenCommServer
         End Set
     End Property
 
-    Friend ReadOnly Property RegOnState As Boolean
+    Friend ReadOnly Property RegOnState As Boolean Implements ICOLib.ICOServer.RegOnState
         Get
             AddRequest(New Request(Request.CommandKind.Query, StringResolver.ResolveString(1738894149) & CStr(_RegOnState)))
             Return _RegOnState
         End Get
     End Property
 
-    Friend Property NormTemp As Double
+    Friend Property NormTemp As Double Implements ICOLib.ICOServer.NormTemp
         Get
             Return _OvenNormTemp
         End Get
@@ -172,7 +172,7 @@ Partial Friend NotInheritable Class OvenCommServer
         End Set
     End Property
 
-    Friend Property HighTemp As Double
+    Friend Property HighTemp As Double Implements ICOLib.ICOServer.HighTemp
         Get
             Return _OvenHighTemp
         End Get
@@ -188,14 +188,14 @@ Partial Friend NotInheritable Class OvenCommServer
         End Set
     End Property
 
-    Friend ReadOnly Property Data As ICOLib.COData
+    Friend ReadOnly Property Data As ICOLib.COData Implements ICOLib.ICOServer.Data
         Get
             AddRequest(New Request(Request.CommandKind.Query, StringResolver.ResolveString(1738894271)))
             Return _Data
         End Get
     End Property
 
-    Friend Property UseCount As UInteger
+    Friend Property UseCount As UInteger Implements ICOLib.ICOServer.UseCount
         Get
             ' Reading the count records which column it belongs to; the setter checks against
             ' this.
@@ -218,21 +218,21 @@ Partial Friend NotInheritable Class OvenCommServer
         End Set
     End Property
 
-    Friend ReadOnly Property TCPosition As Char
+    Friend ReadOnly Property TCPosition As Char Implements ICOLib.ICOServer.TCPosition
         Get
             AddRequest(New Request(Request.CommandKind.Query, StringResolver.ResolveString(1738894025) & CStr(_TCPosition)))
             Return _TCPosition
         End Get
     End Property
 
-    Friend ReadOnly Property CommPortOven As String
+    Friend ReadOnly Property CommPortOven As String Implements ICOLib.ICOServer.CommPortOven
         Get
             AddRequest(New Request(Request.CommandKind.Command, StringResolver.ResolveString(1738894034) & _CommPortOven))
             Return _CommPortOven
         End Get
     End Property
 
-    Friend ReadOnly Property CommPortCol As String
+    Friend ReadOnly Property CommPortCol As String Implements ICOLib.ICOServer.CommPortCol
         Get
             AddRequest(New Request(Request.CommandKind.Command, StringResolver.ResolveString(1738894073) & _CommPortCol))
             Return _CommPortCol

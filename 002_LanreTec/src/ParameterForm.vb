@@ -83,7 +83,7 @@ Friend NotInheritable Class ParameterForm
     ' RowIndex -1 is the header row and is ignored.
     If e.RowIndex <> -1 Then
       Try
-        Dim message As LanreTec.LanreTec.QueuedMessage
+        Dim message As Global.LanreTec.LanreTec.QueuedMessage
         ' Code is the register number taken from the No column.
         message.Code = CInt(ParmList.Rows(e.RowIndex).Cells(StringResolver.ResolveString(1738891237)).Value)
         ' Str always uses '.' as the decimal point and puts a leading space before non-negative

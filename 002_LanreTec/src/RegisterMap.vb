@@ -96,4 +96,19 @@ Friend NotInheritable Class RegisterMap
     Names(96) = StringResolver.ResolveString(1738888656)
   End Sub
 
+  ''' <summary>
+  ''' The value last read from register i; Nothing (0 to CDbl) until a value came in.
+  ''' </summary>
+  Friend Function GetValue(ByVal i As Integer) As Object
+    Return values(i)
+  End Function
+
+  Friend Sub SetValue(ByVal i As Integer, ByVal value As Object)
+    values(i) = value
+  End Sub
+
+  Friend Function GetLastIndex() As Integer
+    Return values.GetUpperBound(0)
+  End Function
+
 End Class

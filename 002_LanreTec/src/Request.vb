@@ -9,6 +9,11 @@ Friend NotInheritable Class Request
     CRITICAL_ERROR
     DATA_AVAILABLE
     DATA_DONE
+    'Server log entries, from the least to the most important.
+    Query
+    Command
+    Log
+    Fault
   End Enum
 
   Friend Kind As CommandKind

@@ -16,6 +16,10 @@ Public NotInheritable Class TagMonitor
 
   Public Event TagChanged As TagChangedHandler
 
+  Public Sub AddTagChanged(handler As TagChangedHandler)
+    AddHandler TagChanged, handler
+  End Sub
+
   ''' <summary>
   ''' ByRef only lets the constructor reassign the caller's variables; the objects are shared with
   ''' the caller either way.

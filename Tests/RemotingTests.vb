@@ -1,0 +1,59 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The remote interface: a client in another application domain subscribes through a real HTTP
+''' channel, and the server's data reaches its callback.
+''' </summary>
+Public Class RemotingTests
+
+    <Fact>
+    Public Sub PublishedDataReachesTheClientsCallback()
+        Dim props As New Hashtable From {{"port", "0"}, {"name", "test-server"}}
+        Dim svrprov As New BinaryServerFormatterSinkProvider With {.TypeFilterLevel = Runtime.Serialization.Formatters.TypeFilterLevel.Full}
+        Dim chan As New HttpChannel(props, New BinaryClientFormatterSinkProvider(), svrprov)
+        ChannelServices.RegisterChannel(chan, False)
+        Dim clientDomain As AppDomain = AppDomain.CreateDomain("client", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            Dim server As New LanreTec.OvenCommServer()
+            RemotingServices.Marshal(server, "callbacktest")
+            Dim client = CType(clientDomain.CreateInstanceAndUnwrap(GetType(CallbackClient).Assembly.FullName, GetType(CallbackClient).FullName), CallbackClient)
+            client.Subscribe(chan.GetUrlsForUri("callbacktest")(0))
+
+            server.OvenData = New COData(7, Now, True, True, 35, 1, 2, 3, 34.5, 40, 4, 5, 6, 1234, 9, 1,
+                                         "20261215", 250, 1600, 30, "C18", 5, "op", "lbl", 42, 3, 60, 12)
+            server.PublishData()
+
+            Dim received As COData = client.LastData()
+            Assert.Equal(7L, received.ID)
+            Assert.Equal(34.5, received.T1_Oven)
+            Assert.Equal("C18", received.Col.BeadType)
+            Assert.Equal(12UI, received.Use.Cycles)
+        Finally
+            AppDomain.Unload(clientDomain)
+            ChannelServices.UnregisterChannel(chan)
+        End Try
+    End Sub
+
+    Public Class CallbackClient
+        Inherits MarshalByRefObject
+
+        Private _last As COData
+
+        Public Sub Subscribe(ByVal url As String)
+            Dim props As New Hashtable From {{"port", "0"}, {"name", "test-client"}}
+            Dim svrprov As New BinaryServerFormatterSinkProvider With {.TypeFilterLevel = Runtime.Serialization.Formatters.TypeFilterLevel.Full}
+            ChannelServices.RegisterChannel(New HttpChannel(props, New BinaryClientFormatterSinkProvider(), svrprov), False)
+            Dim server = CType(RemotingServices.Connect(GetType(ICOServer), url), ICOServer)
+            AddHandler server.NewDataCallback, COEventProxy.Create(AddressOf OnNewData, "test client")
+        End Sub
+
+        Private Sub OnNewData(ByVal Data As COData)
+            _last = Data
+        End Sub
+
+        Public Function LastData() As COData
+            Return _last
+        End Function
+    End Class
+
+End Class
