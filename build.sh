@@ -5,8 +5,10 @@ set -euo pipefail
 cd "$(dirname "$0")"
 mkdir -p stubs/bin
 gcc -shared -fPIC -Wall -O2 -o stubs/bin/TS_LF_SDK.DLL stubs/tslf/tslf.c
+gcc -shared -fPIC -Wall -O2 -o stubs/bin/libmodemlines.so stubs/oven/modemlines.c -ldl
 dotnet build COOven.slnx -nologo -v q
 [ "${1:-}" = "--no-test" ] && exit 0
 export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/bin${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
+export LD_PRELOAD="$PWD/stubs/bin/libmodemlines.so"
 if [ -z "${DISPLAY:-}" ]; then set -- xvfb-run -a -s "-screen 0 1280x1024x24"; else set --; fi
 "$@" dotnet test COOven.slnx --no-build -nologo --logger "console;verbosity=normal"

@@ -10,7 +10,7 @@ Public Class RemotingTests
     Public Sub PublishedDataReachesTheClientsCallback()
         Dim props As New Hashtable From {{"port", "0"}, {"name", "test-server"}}
         Dim svrprov As New BinaryServerFormatterSinkProvider With {.TypeFilterLevel = Runtime.Serialization.Formatters.TypeFilterLevel.Full}
-        Dim chan As New HttpChannel(props, New BinaryClientFormatterSinkProvider(), svrprov)
+        Dim chan As New HttpChannel(props, New BinaryClientFormatterSinkProvider() With {.Next = New ResponseClosingSinkProvider()}, svrprov)
         ChannelServices.RegisterChannel(chan, False)
         Dim clientDomain As AppDomain = AppDomain.CreateDomain("client", Nothing, AppDomain.CurrentDomain.SetupInformation)
         Try
@@ -42,7 +42,7 @@ Public Class RemotingTests
         Public Sub Subscribe(ByVal url As String)
             Dim props As New Hashtable From {{"port", "0"}, {"name", "test-client"}}
             Dim svrprov As New BinaryServerFormatterSinkProvider With {.TypeFilterLevel = Runtime.Serialization.Formatters.TypeFilterLevel.Full}
-            ChannelServices.RegisterChannel(New HttpChannel(props, New BinaryClientFormatterSinkProvider(), svrprov), False)
+            ChannelServices.RegisterChannel(New HttpChannel(props, New BinaryClientFormatterSinkProvider() With {.Next = New ResponseClosingSinkProvider()}, svrprov), False)
             Dim server = CType(RemotingServices.Connect(GetType(ICOServer), url), ICOServer)
             AddHandler server.NewDataCallback, COEventProxy.Create(AddressOf OnNewData, "test client")
         End Sub

@@ -192,6 +192,7 @@ Partial Public Class LanreTec
         Try
             Dim svrprov As New BinaryServerFormatterSinkProvider()
             Dim clntprov As New BinaryClientFormatterSinkProvider()
+            clntprov.Next = New ICOLib.ResponseClosingSinkProvider()
             Dim props As Hashtable = New Hashtable()
 
             svrprov.TypeFilterLevel = System.Runtime.Serialization.Formatters.TypeFilterLevel.Full

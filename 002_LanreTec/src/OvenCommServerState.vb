@@ -98,7 +98,17 @@ Partial Friend NotInheritable Class OvenCommServer
     End Sub
 
     Friend Sub PublishData()
-        RaiseEvent NewDataCallback(_Data)
+        'Sent from a pool thread: a client's callback may wait for the client's window, which may
+        'itself be waiting for this server and so for LanreTec's window.
+        Dim data As ICOLib.COData = _Data
+        Threading.ThreadPool.QueueUserWorkItem(
+            Sub()
+                Try
+                    RaiseEvent NewDataCallback(data)
+                Catch ex As Exception
+                    AddRequest(New Request(Request.CommandKind.Fault, ex.Message))
+                End Try
+            End Sub)
     End Sub
 
     Friend ReadOnly Property ServerLogBuffer As Queue(Of Request)

@@ -47,6 +47,7 @@ Friend NotInheritable Class PortSession
   ''' Sets the frame the oven speaks, one line each, ended by the port's NewLine:
   ''' request "CO?" (Name Suffix); answer "BEGIN" (Header), "R0=30" ... "R154=0" (Prefix, number,
   ''' Separator, value, invariant), then "END=155" (Footer, Separator, count), kept as Terminator.
+  ''' Format is that of a COM log line (time, text).
   ''' </summary>
   Friend Sub Initialize()
     Name = "CO"
@@ -56,7 +57,6 @@ Friend NotInheritable Class PortSession
     Separator = "="
     Footer = "END"
     Format = "{0:HH:mm:ss} {1}"
-    Terminator = ""
     _pendingText = ""
     _received = -1
   End Sub
@@ -100,9 +100,10 @@ Friend NotInheritable Class PortSession
 
   ''' <summary>
   ''' Takes what came in since the last poll and asks for the next set; True when a whole set came in.
+  ''' (Mono's ReadExisting waits out ReadTimeout and throws when nothing came in.)
   ''' </summary>
   Friend Function Poll() As Boolean
-    Poll = Parse(_port.ReadExisting())
+    Poll = _port.BytesToRead > 0 AndAlso Parse(_port.ReadExisting())
     _port.WriteLine(Name & Suffix)
   End Function
 

@@ -18,8 +18,8 @@ Module OvenStub
 
   Sub Main(ByVal args() As String)
     Reset()
-    Dim input As New IO.StreamReader(New IO.FileStream(args(0), IO.FileMode.Open, IO.FileAccess.Read))
-    Dim output As New IO.StreamWriter(New IO.FileStream(args(0), IO.FileMode.Open, IO.FileAccess.Write))
+    Dim input As New IO.StreamReader(New IO.FileStream(args(0), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite))
+    Dim output As New IO.StreamWriter(New IO.FileStream(args(0), IO.FileMode.Open, IO.FileAccess.Write, IO.FileShare.ReadWrite))
     output.NewLine = vbCrLf
     output.AutoFlush = True
     Console.WriteLine("Oven stand-in on " & args(0))

@@ -4,7 +4,7 @@
  * RTS on Open and reads CTS for CtsHolding through TIOCMGET/TIOCMSET/TIOCMBIS/TIOCMBIC, which a pty
  * refuses. Where the real ioctl refuses one of these on a terminal, the lines are kept here: they
  * start with the device's lines up (CTS, DSR, CD) and take what the program sets.
- * Build: gcc -shared -fPIC -o stubs/bin/libmodemlines.so stubs/oven/modemlines.c -ldl
+ * Build (build.sh): gcc -shared -fPIC -Wall -O2 -o stubs/bin/libmodemlines.so stubs/oven/modemlines.c -ldl
  */
 #define _GNU_SOURCE
 #include <dlfcn.h>
