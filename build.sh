@@ -11,4 +11,6 @@ dotnet build COOven.slnx -nologo -v q
 export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/bin${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 export LD_PRELOAD="$PWD/stubs/bin/libmodemlines.so"
 if [ -z "${DISPLAY:-}" ]; then set -- xvfb-run -a -s "-screen 0 1280x1024x24"; else set --; fi
-"$@" dotnet test COOven.slnx --no-build -nologo --logger "console;verbosity=normal"
+# The window's tests run in a test process of their own, apart from the ports and tags the others open.
+"$@" dotnet test COOven.slnx --no-build -nologo --logger "console;verbosity=normal" --filter "FullyQualifiedName!~WindowTests"
+"$@" dotnet test COOven.slnx --no-build -nologo --logger "console;verbosity=normal" --filter "FullyQualifiedName~WindowTests"

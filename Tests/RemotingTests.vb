@@ -24,6 +24,11 @@ Public Class RemotingTests
             server.PublishData()
 
             Dim received As COData = client.LastData()
+            For wait As Integer = 1 To 50
+                If received IsNot Nothing Then Exit For
+                Threading.Thread.Sleep(100)
+                received = client.LastData()
+            Next
             Assert.Equal(7L, received.ID)
             Assert.Equal(34.5, received.T1_Oven)
             Assert.Equal("C18", received.Col.BeadType)

@@ -1,6 +1,6 @@
 Namespace My
 
-    'The program's user settings; their defaults stand in App.config too.
+    'The program's user settings, with their defaults.
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
 

@@ -1,0 +1,160 @@
+''' <summary>
+''' LanreTec's window as the program runs it, on a thread of its own with a message loop, with
+''' its server on port 1554 and a client's proxy to it.
+''' </summary>
+Public NotInheritable Class WindowFixture
+    Friend ReadOnly Window As LanreTec.LanreTec
+    Friend ReadOnly Server As ICOServer
+
+    Public Sub New()
+        With LanreTec.My.MySettings.Default
+            .OptionCode = "" : .NormTemp = 30 : .HighTemp = 50 : .ServerLogLevel = 0
+            .ShowGraph = False : .AutoconnectCOM = False : .ComPort = "No selection"
+        End With
+        Dim shown As New Threading.ManualResetEvent(False)
+        Dim created As LanreTec.LanreTec = Nothing
+        Dim ui As New Threading.Thread(Sub()
+                                           created = New LanreTec.LanreTec()
+                                           AddHandler created.Shown, Sub() shown.Set()
+                                           Application.Run(created)
+                                       End Sub) With {.IsBackground = True}
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        Assert.True(shown.WaitOne(30000))
+        Window = created
+        Server = CType(RemotingServices.Connect(GetType(ICOServer), "http://localhost:1554/serverint0"), ICOServer)
+    End Sub
+
+    Friend Function OnWindow(Of T)(ByVal f As Func(Of T)) As T
+        Return CType(Window.Invoke(f), T)
+    End Function
+
+    'Two ticks of the poll timer.
+    Friend Sub WaitForPoll()
+        Threading.Thread.Sleep(2200)
+    End Sub
+End Class
+
+<CollectionDefinition("Window")>
+Public Class WindowCollection
+    Implements ICollectionFixture(Of WindowFixture)
+End Class
+
+''' <summary>
+''' The remote calls through the channel to OvenCommServer and on to the window, and the window's
+''' own dialogs.
+''' </summary>
+<Collection("Window")>
+Public Class WindowTests
+    Private ReadOnly _f As WindowFixture
+
+    Public Sub New(ByVal fixture As WindowFixture)
+        _f = fixture
+    End Sub
+
+    <Fact>
+    Public Sub SetTempReachesTheWindowAndOutOfRangeChangesNothing()
+        _f.Server.NormTemp = 35
+        _f.Server.HighTemp = 45
+        _f.Server.NormTemp = 61
+        _f.WaitForPoll()
+        Assert.Equal("35.0", _f.OnWindow(Function() _f.Window.txtTempNorm.Text))
+        Assert.Equal("45.0", _f.OnWindow(Function() _f.Window.txtTempHigh.Text))
+        Assert.Equal(35.0, _f.Server.NormTemp)
+    End Sub
+
+    <Fact>
+    Public Sub LockUIGreysOutTheControlsAndUnlockBringsThemBack()
+        _f.Server.LockUI = True
+        Assert.False(_f.OnWindow(Function() _f.Window.TiltButton.Enabled Or _f.Window.txtTempNorm.Enabled))
+        _f.Server.LockUI = False
+        Assert.True(_f.OnWindow(Function() _f.Window.TiltButton.Enabled And _f.Window.txtTempNorm.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub OptionCodeIsAppliedAndStored()
+        _f.Server.SetOptionCode("4711-0815-1234")
+        Assert.Equal("4711-0815-1234", LanreTec.My.MySettings.Default.OptionCode)
+        Assert.Equal(60.0, _f.OnWindow(Function() _f.Window.serverint0.MaxLEN))
+    End Sub
+
+    <Fact>
+    Public Sub CallbackGetsTheWindowsDataEachPoll()
+        Dim received As New Concurrent.ConcurrentQueue(Of COData)
+        Dim callback As NewDataCallbackDel = COEventProxy.Create(Sub(d) received.Enqueue(d), "test")
+        Assert.False(_f.Server.CheckCallback(callback))
+        AddHandler _f.Server.NewDataCallback, callback
+        Assert.True(_f.Server.CheckCallback(callback))
+        _f.WaitForPoll()
+        RemoveHandler _f.Server.NewDataCallback, callback
+        Assert.True(received.Count >= 2)
+        Assert.True(received(1).ID > received(0).ID)
+    End Sub
+
+    <Fact>
+    Public Sub ServerLogShowsOnlyEntriesAtItsLevel()
+        LanreTec.My.MySettings.Default.ServerLogLevel = LanreTec.Request.CommandKind.Command
+        Try
+            Dim before As Integer = _f.OnWindow(Function() _f.Window.ConsoleList.Items.Count)
+            Dim connected As Boolean = _f.Server.Connected
+            _f.Server.SetRegOff()
+            _f.WaitForPoll()
+            Dim lines As String() = _f.OnWindow(Function() _f.Window.ConsoleList.Items.Cast(Of String)().ToArray())
+            Assert.Contains(CInt(LanreTec.Request.CommandKind.Command) & ":" & LanreTec.StringResolver.ResolveString(1738894133), lines)
+            Assert.DoesNotContain(lines, Function(l) l.StartsWith(CInt(LanreTec.Request.CommandKind.Query) & ":"))
+        Finally
+            LanreTec.My.MySettings.Default.ServerLogLevel = 0
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OptionsWithAComLogLevelThatIsNoNumberStayOpen()
+        Dim stays As Boolean = _f.OnWindow(Function()
+                                              Dim options As New LanreTec.OptionsForm()
+                                              options.Show()
+                                              options.ComLogLevelBox.Text = "many"
+                                              options.OkButton.PerformClick()
+                                              Dim open As Boolean = options.Visible
+                                              options.Close()
+                                              Return open
+                                          End Function)
+        Assert.True(stays)
+    End Sub
+
+    <Fact>
+    Public Sub TagEditorPresetsComeBackAndTodayFillsTheDate()
+        Dim values As String() = _f.OnWindow(Function()
+                                                 Dim editor As New LanreTec.dlgTagEditor()
+                                                 editor.Show()
+                                                 editor.TodayButton.PerformClick()
+                                                 editor.PreOuterDiamBox.Text = "1.6"
+                                                 editor.PreBeadTypeBox.Text = "C18"
+                                                 editor.SavePresetButton.PerformClick()
+                                                 editor.PreBeadTypeBox.Text = ""
+                                                 editor.LoadPresetButton.PerformClick()
+                                                 Dim shown As String() = {editor.PrePullDateBox.Text, editor.PreOuterDiamBox.Text, editor.PreBeadTypeBox.Text}
+                                                 editor.Close()
+                                                 Return shown
+                                             End Function)
+        Assert.Equal({Format(Today, "yyyyMMdd"), "1.6", "C18"}, values)
+    End Sub
+
+    <Fact>
+    Public Sub GraphDrawsFromTheFirstPoll()
+        Dim graph As LanreTec.GraphForm = _f.OnWindow(Function()
+                                                          Dim g As New LanreTec.GraphForm()
+                                                          g.Show()
+                                                          Return g
+                                                      End Function)
+        _f.OnWindow(Function()
+                        graph.DrawScrollingTrace()
+                        Return True
+                    End Function)
+        Assert.NotNull(_f.OnWindow(Function() graph.PicGraph.Image))
+        _f.OnWindow(Function()
+                        graph.Close()
+                        Return True
+                    End Function)
+    End Sub
+
+End Class
