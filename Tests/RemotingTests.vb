@@ -39,6 +39,24 @@ Public Class RemotingTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub UseCountIsWrittenOnlyToTheColumnItWasReadFrom()
+        Dim server As New LanreTec.OvenCommServer()
+        Dim written As New List(Of UInteger)
+        server.Subscribe(New LanreTec.OvenCommServer.UseCountHandler(Sub(line, count) written.Add(line)))
+        server.OvenData = Column(1234)
+        server.UseCount = 1
+        server.UseCount = server.UseCount + 1UI
+        server.OvenData = Column(99)
+        server.UseCount = 5
+        Assert.Equal({1234UI}, written)
+        Assert.Equal(2, server.ServerLogBuffer.Where(Function(r) r.Kind = LanreTec.Request.CommandKind.Fault).Count())
+    End Sub
+
+    Private Shared Function Column(ByVal unique As UInteger) As COData
+        Return New COData(1, Now, True, False, 30, 0, 0, 0, 30, 30, 0, 0, 0, unique, 0, 1, "", 0, 0, 0, "", 0, "", "", 0, 3, 0, 0)
+    End Function
+
     Public Class CallbackClient
         Inherits MarshalByRefObject
 

@@ -3,8 +3,11 @@
 ''' its server on port 1554 and a client's proxy to it.
 ''' </summary>
 Public NotInheritable Class WindowFixture
+    Implements IDisposable
     Friend ReadOnly Window As LanreTec.LanreTec
     Friend ReadOnly Server As ICOServer
+    Friend ReadOnly OvenPort As String = "/tmp/windowtest-" & Guid.NewGuid().ToString("N")
+    Private _started As Process()
 
     Public Sub New()
         With LanreTec.My.MySettings.Default
@@ -28,6 +31,25 @@ Public NotInheritable Class WindowFixture
     Friend Function OnWindow(Of T)(ByVal f As Func(Of T)) As T
         Return CType(Window.Invoke(f), T)
     End Function
+
+    'The oven stand-in on a pty pair of its own, as stubs/oven/start-oven.sh starts it.
+    Friend Sub StartOven()
+        Dim stubBin As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.File.Exists(IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe"))
+            stubBin = IO.Path.GetDirectoryName(stubBin.TrimEnd("/"c))
+        Loop
+        Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=" & OvenPort & " pty,raw,echo=0,link=" & OvenPort & "-oven")
+        Do Until IO.File.Exists(OvenPort) And IO.File.Exists(OvenPort & "-oven")
+            Threading.Thread.Sleep(50)
+        Loop
+        _started = {socat, Process.Start("mono", IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe") & " " & OvenPort & "-oven")}
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each started As Process In If(_started, {})
+            If Not started.HasExited Then started.Kill()
+        Next
+    End Sub
 
     'Two ticks of the poll timer.
     Friend Sub WaitForPoll()
@@ -76,6 +98,28 @@ Public Class WindowTests
         _f.Server.SetOptionCode("4711-0815-1234")
         Assert.Equal("4711-0815-1234", LanreTec.My.MySettings.Default.OptionCode)
         Assert.Equal(60.0, _f.OnWindow(Function() _f.Window.serverint0.MaxLEN))
+    End Sub
+
+    <Fact>
+    Public Sub CommConnectPollsTheOvenIntoTheWindowAndTheParameterEditor()
+        _f.StartOven()
+        Assert.True(_f.Server.CommConnect(_f.OvenPort))
+        Try
+            _f.WaitForPoll()
+            Assert.Equal("22", _f.OnWindow(Function() _f.Window.txtCurrTemp.Text))
+            Assert.StartsWith("22 - Control Oven Monitor", _f.OnWindow(Function() _f.Window.Text))
+            Dim oven As Object = _f.OnWindow(Function()
+                                                 Dim editor As New LanreTec.ParameterForm()
+                                                 editor.Show()
+                                                 Dim row As DataGridViewRow = editor.ParmList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = 100)
+                                                 editor.Close()
+                                                 Return row.Cells(2).Value
+                                             End Function)
+            Assert.Equal(22.0, CDbl(oven))
+        Finally
+            _f.Server.CommDisconnect()
+        End Try
+        Assert.False(_f.Server.Connected)
     End Sub
 
     <Fact>

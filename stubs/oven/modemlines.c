@@ -25,8 +25,13 @@ int ioctl(int fd, unsigned long request, ...)
 	if (!real_ioctl)
 		real_ioctl = (int (*)(int, unsigned long, ...))dlsym(RTLD_NEXT, "ioctl");
 	int result = real_ioctl(fd, request, arg);
-	if (result != -1 || (errno != ENOTTY && errno != EINVAL) || !isatty(fd))
+	int error = errno;
+	/* Only the four line requests, checked before isatty, whose own ioctl would come back here. */
+	if (result != -1 || (error != ENOTTY && error != EINVAL) || (request != TIOCMGET &&
+	    request != TIOCMSET && request != TIOCMBIS && request != TIOCMBIC) || !isatty(fd)) {
+		errno = error;
 		return result;
+	}
 	int *value = arg;
 	switch (request) {
 	case TIOCMGET: *value = lines; return 0;
