@@ -6,7 +6,8 @@ Public NotInheritable Class WindowFixture
     Implements IDisposable
     Friend ReadOnly Window As LanreTec.LanreTec
     Friend ReadOnly Server As ICOServer
-    Friend ReadOnly OvenPort As String = "/tmp/windowtest-" & Guid.NewGuid().ToString("N")
+    'A name the window's port list shows, as the stand-in's /dev/ttyUSB7 is.
+    Friend ReadOnly OvenPort As String = "/dev/ttyUSB8"
     Private _started As Process()
 
     Public Sub New()
@@ -14,6 +15,7 @@ Public NotInheritable Class WindowFixture
             .OptionCode = "" : .NormTemp = 30 : .HighTemp = 50 : .ServerLogLevel = 0
             .ShowGraph = False : .AutoconnectCOM = False : .ComPort = "No selection"
         End With
+        StartOven()
         Dim shown As New Threading.ManualResetEvent(False)
         Dim created As LanreTec.LanreTec = Nothing
         Dim ui As New Threading.Thread(Sub()
@@ -33,16 +35,16 @@ Public NotInheritable Class WindowFixture
     End Function
 
     'The oven stand-in on a pty pair of its own, as stubs/oven/start-oven.sh starts it.
-    Friend Sub StartOven()
+    Private Sub StartOven()
         Dim stubBin As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until IO.File.Exists(IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe"))
             stubBin = IO.Path.GetDirectoryName(stubBin.TrimEnd("/"c))
         Loop
-        Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=" & OvenPort & " pty,raw,echo=0,link=" & OvenPort & "-oven")
-        Do Until IO.File.Exists(OvenPort) And IO.File.Exists(OvenPort & "-oven")
+        Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=" & OvenPort & " pty,raw,echo=0,link=/tmp/windowtest-oven")
+        Do Until IO.File.Exists(OvenPort) And IO.File.Exists("/tmp/windowtest-oven")
             Threading.Thread.Sleep(50)
         Loop
-        _started = {socat, Process.Start("mono", IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe") & " " & OvenPort & "-oven")}
+        _started = {socat, Process.Start("mono", IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe") & " /tmp/windowtest-oven")}
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -102,25 +104,33 @@ Public Class WindowTests
 
     <Fact>
     Public Sub CommConnectPollsTheOvenIntoTheWindowAndTheParameterEditor()
-        _f.StartOven()
         Assert.True(_f.Server.CommConnect(_f.OvenPort))
         Try
             _f.WaitForPoll()
             Assert.Equal("22", _f.OnWindow(Function() _f.Window.txtCurrTemp.Text))
             Assert.StartsWith("22 - Control Oven Monitor", _f.OnWindow(Function() _f.Window.Text))
-            Dim oven As Object = _f.OnWindow(Function()
-                                                 Dim editor As New LanreTec.ParameterForm()
-                                                 editor.Show()
-                                                 Dim row As DataGridViewRow = editor.ParmList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = 100)
-                                                 editor.Close()
-                                                 Return row.Cells(2).Value
-                                             End Function)
-            Assert.Equal(22.0, CDbl(oven))
+            Assert.Equal(22.0, CDbl(EditRegister(100, Nothing)))
+            EditRegister(6, "65")
+            _f.WaitForPoll()
+            Assert.Equal(65.0, CDbl(EditRegister(6, Nothing)))
         Finally
             _f.Server.CommDisconnect()
         End Try
         Assert.False(_f.Server.Connected)
     End Sub
+
+    'Opens the parameter editor, which reads every register, and edits one register's value.
+    Private Function EditRegister(ByVal register As Integer, ByVal value As String) As Object
+        Return _f.OnWindow(Function()
+                               Dim editor As New LanreTec.ParameterForm()
+                               editor.Show()
+                               Dim cell As DataGridViewCell = editor.ParmList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = register).Cells(2)
+                               Dim shown As Object = cell.Value
+                               If value IsNot Nothing Then cell.Value = value
+                               editor.Close()
+                               Return shown
+                           End Function)
+    End Function
 
     <Fact>
     Public Sub CallbackGetsTheWindowsDataEachPoll()

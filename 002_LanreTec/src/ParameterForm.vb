@@ -14,6 +14,8 @@ Friend NotInheritable Class ParameterForm
     ApplicationHost.GetInstance().GetController().Log.ReadAll()
     ApplicationHost.GetInstance().GetController().GetMonitor().Start()
     ParmList.Rows.Clear()
+    ' Mono raises CellValueChanged for the cells of added rows, which are no edits.
+    RemoveHandler ParmList.CellValueChanged, AddressOf ParmList_CellValueChanged
     Dim rowIndex As Integer
     ' Covers indexes 0 to GetLastIndex inclusive; registers with type code 0 are skipped.
     For i As Integer = 0 To ApplicationHost.GetInstance().GetController().Log.Table.GetLastIndex()
@@ -32,6 +34,7 @@ Friend NotInheritable Class ParameterForm
         End If
       End If
     Next i
+    AddHandler ParmList.CellValueChanged, AddressOf ParmList_CellValueChanged
     System.Windows.Forms.Cursor.Current = Cursors.Default
   End Sub
 
@@ -82,6 +85,8 @@ Friend NotInheritable Class ParameterForm
   Private Sub ParmList_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ParmList.CellValueChanged
     ' RowIndex -1 is the header row and is ignored.
     If e.RowIndex <> -1 Then
+      ' Mono raises the event again, before storing, for the value set below.
+      RemoveHandler ParmList.CellValueChanged, AddressOf ParmList_CellValueChanged
       Try
         Dim message As Global.LanreTec.LanreTec.QueuedMessage
         ' Code is the register number taken from the No column.
@@ -97,6 +102,7 @@ Friend NotInheritable Class ParameterForm
         MessageBox.Show(ex.Message, StringResolver.ResolveString(1738890685), MessageBoxButtons.OK)
         ParmList.Rows(e.RowIndex).Cells(StringResolver.ResolveString(1738890764)).Value = _oldValue
       End Try
+      AddHandler ParmList.CellValueChanged, AddressOf ParmList_CellValueChanged
     End If
   End Sub
 
