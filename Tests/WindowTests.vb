@@ -12,7 +12,7 @@ Public NotInheritable Class WindowFixture
 
     Public Sub New()
         With LanreTec.My.MySettings.Default
-            .OptionCode = "" : .NormTemp = 30 : .HighTemp = 50 : .ServerLogLevel = 0
+            .OptionCode = "" : .NormTemp = 30 : .HighTemp = 50 : .ServerLogLevel = 0 : .COMLogLevel = 0
             .ShowGraph = False : .AutoconnectCOM = False : .ComPort = "No selection"
         End With
         StartOven()
@@ -119,6 +119,30 @@ Public Class WindowTests
         Assert.False(_f.Server.Connected)
     End Sub
 
+    <Fact>
+    Public Sub RegulatorGoesOffWhenTheColumnStaysTooHot()
+        Assert.True(_f.Server.CommConnect(_f.OvenPort))
+        Try
+            _f.Server.SetRegOn()
+            _f.WaitForPoll()
+            _f.WaitForPoll()
+            Assert.True(_f.Server.RegOnState)
+            _f.Window.CommandQueue.Enqueue(New LanreTec.LanreTec.QueuedMessage With {.Code = 100, .Text = " 99"})
+            _f.WaitForPoll()
+            _f.WaitForPoll()
+            _f.WaitForPoll()
+            _f.WaitForPoll()
+            Dim log As String() = _f.OnWindow(Function() _f.Window.ComLogList.Items.Cast(Of String)().ToArray())
+            Assert.Contains(log, Function(l) l.EndsWith("Warning: column temperature too high"))
+            Assert.Contains(log, Function(l) l.EndsWith("Column temperature too high to control"))
+            Assert.False(_f.Server.RegOnState)
+        Finally
+            _f.Window.ResetPending = True
+            _f.WaitForPoll()
+            _f.Server.CommDisconnect()
+        End Try
+    End Sub
+
     'Opens the parameter editor, which reads every register, and edits one register's value.
     Private Function EditRegister(ByVal register As Integer, ByVal value As String) As Object
         Return _f.OnWindow(Function()
@@ -149,7 +173,10 @@ Public Class WindowTests
     Public Sub ServerLogShowsOnlyEntriesAtItsLevel()
         LanreTec.My.MySettings.Default.ServerLogLevel = LanreTec.Request.CommandKind.Command
         Try
-            Dim before As Integer = _f.OnWindow(Function() _f.Window.ConsoleList.Items.Count)
+            _f.OnWindow(Function()
+                            _f.Window.ConsoleList.Items.Clear()
+                            Return True
+                        End Function)
             Dim connected As Boolean = _f.Server.Connected
             _f.Server.SetRegOff()
             _f.WaitForPoll()
