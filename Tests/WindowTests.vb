@@ -8,13 +8,15 @@ Public NotInheritable Class WindowFixture
     Friend ReadOnly Server As ICOServer
     'A name the window's port list shows, as the stand-in's /dev/ttyUSB7 is.
     Friend ReadOnly OvenPort As String = "/dev/ttyUSB8"
+    Friend ReadOnly TagFile As String = IO.Path.GetTempFileName()
     Private _started As Process()
 
     Public Sub New()
         With LanreTec.My.MySettings.Default
             .OptionCode = "" : .NormTemp = 30 : .HighTemp = 50 : .ServerLogLevel = 0 : .COMLogLevel = 0
-            .ShowGraph = False : .AutoconnectCOM = False : .ComPort = "No selection"
+            .ShowGraph = False : .AutoconnectCOM = False : .ComPort = "No selection" : .ComPortCol = "TSLF1"
         End With
+        Environment.SetEnvironmentVariable("TSLF_TAG_FILE", TagFile)
         StartOven()
         Dim shown As New Threading.ManualResetEvent(False)
         Dim created As LanreTec.LanreTec = Nothing
@@ -48,6 +50,7 @@ Public NotInheritable Class WindowFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        IO.File.Delete(TagFile)
         For Each started As Process In If(_started, {})
             If Not started.HasExited Then started.Kill()
         Next
@@ -142,6 +145,34 @@ Public Class WindowTests
             _f.Server.CommDisconnect()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub WriteTagDataReachesOnlyTheTagOfItsIdentity()
+        Dim tag(83) As Byte
+        BitConverter.GetBytes(1234UI).CopyTo(tag, 0)
+        IO.File.WriteAllBytes(_f.TagFile, tag)
+        Try
+            Assert.True(WaitFor(Function() _f.Server.Data IsNot Nothing AndAlso _f.Server.Data.ColUnique = 1234UI))
+            Dim col As COColData = _f.Server.Data.Col
+            col.UserID = 142
+            _f.Server.SetColData(1234, col)
+            Assert.True(WaitFor(Function() BitConverter.ToUInt32(IO.File.ReadAllBytes(_f.TagFile), 68) = 142UI))
+            col.UserID = 7
+            _f.Server.SetColData(999, col)
+            Assert.False(WaitFor(Function() BitConverter.ToUInt32(IO.File.ReadAllBytes(_f.TagFile), 68) = 7UI))
+        Finally
+            IO.File.Delete(_f.TagFile)
+        End Try
+    End Sub
+
+    'Ten seconds for the tag monitor's two-second rounds.
+    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        For wait As Integer = 1 To 20
+            If condition() Then Return True
+            Threading.Thread.Sleep(500)
+        Next
+        Return False
+    End Function
 
     'Opens the parameter editor, which reads every register, and edits one register's value.
     Private Function EditRegister(ByVal register As Integer, ByVal value As String) As Object
