@@ -11,6 +11,7 @@ dotnet build COOven.slnx -nologo -v q
 export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/bin${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 export LD_PRELOAD="$PWD/stubs/bin/libmodemlines.so"
 if [ -z "${DISPLAY:-}" ]; then set -- xvfb-run -a -s "-screen 0 1280x1024x24"; else set --; fi
-# The window's tests run in a test process of their own, apart from the ports and tags the others open.
+# The window's tests run in a test process of their own: under Mono, a control the other tests make
+# on the runner's thread first stalls the window's remote calls later.
 "$@" dotnet test COOven.slnx --no-build -nologo --logger "console;verbosity=normal" --filter "FullyQualifiedName!~WindowTests"
 "$@" dotnet test COOven.slnx --no-build -nologo --logger "console;verbosity=normal" --filter "FullyQualifiedName~WindowTests"
