@@ -10,8 +10,7 @@ Public Class OvenTests
     Private ReadOnly _list As New ListBox()
     Private ReadOnly _session As New LanreTec.PortSession()
     Private ReadOnly _port As New SerialPort() With {.BaudRate = 115200, .ReadTimeout = 400, .WriteTimeout = 400, .NewLine = vbCrLf}
-    Private _socat As Process
-    Private _oven As Process
+    Private _started As Process()
 
     Public Sub New()
         _session.Attach(_port, _list)
@@ -21,24 +20,14 @@ Public Class OvenTests
     Public Sub Dispose() Implements IDisposable.Dispose
         _port.Close()
         _session.PauseLogging()
-        For Each started As Process In {_oven, _socat}
-            If started IsNot Nothing AndAlso Not started.HasExited Then started.Kill()
-        Next
+        OvenStandIn.StopAll(_started)
         IO.File.Delete(_portLink)
         IO.File.Delete(_portLink & "-oven")
     End Sub
 
     ' Starts the stand-in on a new pty pair and opens LanreTec's side as LanreTec does on Connect.
     Private Sub ConnectOven()
-        Dim stubBin As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe"))
-            stubBin = IO.Path.GetDirectoryName(stubBin.TrimEnd("/"c))
-        Loop
-        _socat = Process.Start("socat", "pty,raw,echo=0,link=" & _portLink & " pty,raw,echo=0,link=" & _portLink & "-oven")
-        Do Until IO.File.Exists(_portLink) And IO.File.Exists(_portLink & "-oven")
-            Threading.Thread.Sleep(50)
-        Loop
-        _oven = Process.Start("mono", IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe") & " " & _portLink & "-oven")
+        _started = OvenStandIn.Start(_portLink, _portLink & "-oven")
         _port.PortName = _portLink
         _port.Open()
     End Sub
@@ -114,3 +103,25 @@ Public Class OvenTests
     End Sub
 
 End Class
+
+' The oven stand-in (stubs/bin/OvenStub.exe) on a socat pty pair, as stubs/oven/start-oven.sh
+' starts it: LanreTec opens port, the stand-in sits on stubSide.
+Friend Module OvenStandIn
+    Friend Function Start(ByVal port As String, ByVal stubSide As String) As Process()
+        Dim stubBin As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.File.Exists(IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe"))
+            stubBin = IO.Path.GetDirectoryName(stubBin.TrimEnd("/"c))
+        Loop
+        Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=" & port & " pty,raw,echo=0,link=" & stubSide)
+        Do Until IO.File.Exists(port) And IO.File.Exists(stubSide)
+            Threading.Thread.Sleep(50)
+        Loop
+        Return {socat, Process.Start("mono", IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe") & " " & stubSide)}
+    End Function
+
+    Friend Sub StopAll(ByVal started As Process())
+        For Each process As Process In If(started, {})
+            If Not process.HasExited Then process.Kill()
+        Next
+    End Sub
+End Module

@@ -17,7 +17,7 @@ Public NotInheritable Class WindowFixture
             .ShowGraph = False : .AutoconnectCOM = False : .ComPort = "No selection" : .ComPortCol = "TSLF1"
         End With
         Environment.SetEnvironmentVariable("TSLF_TAG_FILE", TagFile)
-        StartOven()
+        _started = OvenStandIn.Start(OvenPort, "/tmp/windowtest-oven")
         Dim shown As New Threading.ManualResetEvent(False)
         Dim created As LanreTec.LanreTec = Nothing
         Dim ui As New Threading.Thread(Sub()
@@ -36,24 +36,9 @@ Public NotInheritable Class WindowFixture
         Return CType(Window.Invoke(f), T)
     End Function
 
-    'The oven stand-in on a pty pair of its own, as stubs/oven/start-oven.sh starts it.
-    Private Sub StartOven()
-        Dim stubBin As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe"))
-            stubBin = IO.Path.GetDirectoryName(stubBin.TrimEnd("/"c))
-        Loop
-        Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=" & OvenPort & " pty,raw,echo=0,link=/tmp/windowtest-oven")
-        Do Until IO.File.Exists(OvenPort) And IO.File.Exists("/tmp/windowtest-oven")
-            Threading.Thread.Sleep(50)
-        Loop
-        _started = {socat, Process.Start("mono", IO.Path.Combine(stubBin, "stubs", "bin", "OvenStub.exe") & " /tmp/windowtest-oven")}
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         IO.File.Delete(TagFile)
-        For Each started As Process In If(_started, {})
-            If Not started.HasExited Then started.Kill()
-        Next
+        OvenStandIn.StopAll(_started)
     End Sub
 
     'Two ticks of the poll timer.
