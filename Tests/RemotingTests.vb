@@ -2,7 +2,7 @@
 
 ''' <summary>
 ''' The remote interface: a client in another application domain subscribes through a real HTTP
-''' channel, and the server's data reaches its callback.
+''' channel, and the server's data reaches its callback, even after a client that is gone.
 ''' </summary>
 Public Class RemotingTests
 
@@ -16,6 +16,8 @@ Public Class RemotingTests
         Try
             Dim server As New LanreTec.OvenCommServer()
             RemotingServices.Marshal(server, "callbacktest")
+            'A client that is gone, subscribed before the live one.
+            AddHandler server.NewDataCallback, Sub(d) Throw New Net.WebException("ConnectFailure (Connection refused)")
             Dim client = CType(clientDomain.CreateInstanceAndUnwrap(GetType(CallbackClient).Assembly.FullName, GetType(CallbackClient).FullName), CallbackClient)
             client.Subscribe(chan.GetUrlsForUri("callbacktest")(0))
 
@@ -33,6 +35,7 @@ Public Class RemotingTests
             Assert.Equal(34.5, received.T1_Oven)
             Assert.Equal("C18", received.Col.BeadType)
             Assert.Equal(12UI, received.Use.Cycles)
+            Assert.Contains(server.ServerLogBuffer, Function(r) r.Kind = LanreTec.Request.CommandKind.Fault AndAlso r.Payload.Contains("Connection refused"))
         Finally
             AppDomain.Unload(clientDomain)
             ChannelServices.UnregisterChannel(chan)

@@ -85,6 +85,7 @@ Public Class WindowTests
 
     <Fact>
     Public Sub OptionCodeIsAppliedAndStored()
+        _f.Window.serverint0.MaxLEN = 90
         _f.Server.SetOptionCode("4711-0815-1234")
         Assert.Equal("4711-0815-1234", LanreTec.My.MySettings.Default.OptionCode)
         Assert.Equal(60.0, _f.OnWindow(Function() _f.Window.serverint0.MaxLEN))
@@ -243,15 +244,24 @@ Public Class WindowTests
                                                           g.Show()
                                                           Return g
                                                       End Function)
-        _f.OnWindow(Function()
-                        graph.DrawScrollingTrace()
-                        Return True
-                    End Function)
-        Assert.NotNull(_f.OnWindow(Function() graph.PicGraph.Image))
-        _f.OnWindow(Function()
-                        graph.Close()
-                        Return True
-                    End Function)
+        Assert.True(_f.Server.CommConnect(_f.OvenPort))
+        Try
+            _f.WaitForPoll()
+            'The oven trace is orange.
+            Dim picture As Bitmap = _f.OnWindow(Function()
+                                                    graph.DrawScrollingTrace()
+                                                    Return New Bitmap(graph.PicGraph.Image)
+                                                End Function)
+            Assert.Contains(Color.Orange.ToArgb(), From x In Enumerable.Range(0, picture.Width)
+                                                   From y In Enumerable.Range(0, picture.Height)
+                                                   Select picture.GetPixel(x, y).ToArgb())
+        Finally
+            _f.Server.CommDisconnect()
+            _f.OnWindow(Function()
+                            graph.Close()
+                            Return True
+                        End Function)
+        End Try
     End Sub
 
 End Class

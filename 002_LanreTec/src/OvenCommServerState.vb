@@ -100,14 +100,19 @@ Partial Friend NotInheritable Class OvenCommServer
     Friend Sub PublishData()
         'Sent from a pool thread: a client's callback may wait for the client's window, which may
         'itself be waiting for this server and so for LanreTec's window.
+        'Each client is called on its own, so one that is gone does not stop the others.
         Dim data As ICOLib.COData = _Data
+        Dim handlers As ICOLib.NewDataCallbackDel = _NewDataCallback
+        If handlers Is Nothing Then Exit Sub
         Threading.ThreadPool.QueueUserWorkItem(
             Sub()
-                Try
-                    RaiseEvent NewDataCallback(data)
-                Catch ex As Exception
-                    AddRequest(New Request(Request.CommandKind.Fault, ex.Message))
-                End Try
+                For Each handler As ICOLib.NewDataCallbackDel In handlers.GetInvocationList()
+                    Try
+                        handler(data)
+                    Catch ex As Exception
+                        AddRequest(New Request(Request.CommandKind.Fault, ex.Message))
+                    End Try
+                Next
             End Sub)
     End Sub
 
