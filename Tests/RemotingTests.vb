@@ -56,6 +56,19 @@ Public Class RemotingTests
         Assert.Equal(2, server.ServerLogBuffer.Where(Function(r) r.Kind = LanreTec.Request.CommandKind.Fault).Count())
     End Sub
 
+    <Fact>
+    Public Sub ClientsPollStopsAndTellsWhenTheServerIsGone()
+        Dim client As New COClient.MainForm()
+        Dim members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        'No server listens on port 1.
+        GetType(COClient.MainForm).GetField("Server", members).SetValue(client, RemotingServices.Connect(GetType(ICOServer), "http://127.0.0.1:1/serverint0"))
+        client.Timer1.Enabled = True
+        GetType(COClient.MainForm).GetMethod("Timer1_Tick", members).Invoke(client, {Nothing, EventArgs.Empty})
+        Assert.False(client.Timer1.Enabled)
+        Assert.StartsWith("Fehler: ", CStr(client.lstConsole.Items(client.lstConsole.Items.Count - 1)))
+        client.Dispose()
+    End Sub
+
     Private Shared Function Column(ByVal unique As UInteger) As COData
         Return New COData(1, Now, True, False, 30, 0, 0, 0, 30, 30, 0, 0, 0, unique, 0, 1, "", 0, 0, 0, "", 0, "", "", 0, 3, 0, 0)
     End Function

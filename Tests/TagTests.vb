@@ -31,9 +31,16 @@ Public Class TagTests
     Private Function Tick(state As LanreTec.TagMonitor.TagState, Optional primary As Boolean = False, Optional secondary As Boolean = False) As LanreTec.TagEventArgs
         Dim result As LanreTec.TagEventArgs = Nothing
         Dim monitor As New LanreTec.TagMonitor(_counter, _current, _pending, state, primary, secondary)
-        AddHandler monitor.TagChanged, Sub(sender, e) result = e
+        Dim runningInStep As Boolean
+        AddHandler monitor.TagChanged, Sub(sender, e)
+                                           result = e
+                                           runningInStep = monitor.IsRunning()
+                                       End Sub
         monitor.Start()
         monitor.WorkerThread.Join()
+        'The window waits on IsRunning when it closes.
+        Assert.True(runningInStep)
+        Assert.False(monitor.IsRunning())
         Return result
     End Function
 

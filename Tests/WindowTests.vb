@@ -29,7 +29,7 @@ Public NotInheritable Class WindowFixture
         ui.Start()
         Assert.True(shown.WaitOne(30000))
         Window = created
-        Server = CType(RemotingServices.Connect(GetType(ICOServer), "http://localhost:1554/serverint0"), ICOServer)
+        Server = CType(RemotingServices.Connect(GetType(ICOServer), "http://127.0.0.1:1554/serverint0"), ICOServer)
     End Sub
 
     Friend Function OnWindow(Of T)(ByVal f As Func(Of T)) As T
@@ -175,6 +175,10 @@ Public Class WindowTests
 
     <Fact>
     Public Sub CallbackGetsTheWindowsDataEachPoll()
+        'The server is open to this machine only.
+        Dim listeners = Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpListeners().Where(Function(l) l.Port = 1554)
+        Assert.NotEmpty(listeners)
+        Assert.All(listeners, Sub(l) Assert.True(Net.IPAddress.IsLoopback(l.Address)))
         Dim received As New Concurrent.ConcurrentQueue(Of COData)
         Dim callback As NewDataCallbackDel = COEventProxy.Create(Sub(d) received.Enqueue(d), "test")
         Assert.False(_f.Server.CheckCallback(callback))
@@ -207,16 +211,49 @@ Public Class WindowTests
 
     <Fact>
     Public Sub OptionsWithAComLogLevelThatIsNoNumberStayOpen()
+        Dim told As Boolean
         Dim stays As Boolean = _f.OnWindow(Function()
                                               Dim options As New LanreTec.OptionsForm()
                                               options.Show()
                                               options.ComLogLevelBox.Text = "many"
-                                              options.OkButton.PerformClick()
+                                              told = ShowsAMessage(Sub() options.OkButton.PerformClick())
                                               Dim open As Boolean = options.Visible
                                               options.Close()
                                               Return open
                                           End Function)
         Assert.True(stays)
+        Assert.True(told)
+    End Sub
+
+    'Runs the action on the window's thread; True when it showed a message box, which is closed.
+    Private Shared Function ShowsAMessage(ByVal action As Action) As Boolean
+        Dim shown As Boolean = False
+        Using closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub()
+                                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                            shown = True
+                                            box.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            action()
+        End Using
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub TagEditorTellsOfAnOuterDiameterThatIsNoNumberAndWritesNothing()
+        Dim results As Boolean() = _f.OnWindow(Function()
+                                                   Dim editor As New LanreTec.dlgTagEditor()
+                                                   editor.Show()
+                                                   editor.PreOuterDiamBox.Text = "wide"
+                                                   _f.Window.DataChanged = False
+                                                   Dim written As Boolean = ShowsAMessage(Sub() editor.WriteDataButton.PerformClick())
+                                                   Dim result As Boolean() = {written, _f.Window.DataChanged, ShowsAMessage(Sub() editor.SavePresetButton.PerformClick())}
+                                                   editor.Close()
+                                                   Return result
+                                               End Function)
+        Assert.Equal({True, False, True}, results)
     End Sub
 
     <Fact>
@@ -230,11 +267,13 @@ Public Class WindowTests
                                                  editor.SavePresetButton.PerformClick()
                                                  editor.PreBeadTypeBox.Text = ""
                                                  editor.LoadPresetButton.PerformClick()
-                                                 Dim shown As String() = {editor.PrePullDateBox.Text, editor.PreOuterDiamBox.Text, editor.PreBeadTypeBox.Text}
+                                                 'The caption on the use count's row.
+                                                 Dim countCaption As String = editor.UseGroup.Controls.OfType(Of Label)().Single(Function(l) Math.Abs(l.Top - editor.UseCountBox.Top) < 5).Text
+                                                 Dim shown As String() = {editor.PrePullDateBox.Text, editor.PreOuterDiamBox.Text, editor.PreBeadTypeBox.Text, countCaption}
                                                  editor.Close()
                                                  Return shown
                                              End Function)
-        Assert.Equal({Format(Today, "yyyyMMdd"), "1.6", "C18"}, values)
+        Assert.Equal({Format(Today, "yyyyMMdd"), "1.6", "C18", "Count"}, values)
     End Sub
 
     <Fact>

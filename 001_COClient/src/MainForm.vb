@@ -232,8 +232,7 @@ Public Class MainForm
         ' Reg On
         Server.SetRegOn()
         lblRegOnState.Text = Server.RegOnState
-        ' Timer1 polls RegOnState and TCPosition every 500 ms. Nothing in this form stops it
-        ' again.
+        ' Timer1 polls RegOnState and TCPosition every 500 ms until the server cannot be reached.
         Timer1.Enabled = True ' activate timer
     End Sub
 
@@ -245,8 +244,15 @@ Public Class MainForm
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
-        lblRegOnState.Text = Server.RegOnState
-        lblTCPosition.Text = Server.TCPosition
+        Try
+            lblRegOnState.Text = Server.RegOnState
+            lblTCPosition.Text = Server.TCPosition
+        Catch ex As Exception
+            ' The buttons that start the timer start it again.
+            Timer1.Enabled = False
+            lstConsole.Items.Add("Fehler: " & ex.Message)
+            EnsureVisible()
+        End Try
     End Sub
 
     Private Sub PollTest_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PollTest.Click

@@ -148,6 +148,9 @@ Partial Friend NotInheritable Class GraphForm
             graphic.Dispose()
 
         Catch ex As Exception
+            ' The shown picture may be the one kept for disposal; it stays shown, so it is not
+            ' disposed.
+            p_graph_old = Nothing
         End Try
 
     End Sub
@@ -327,6 +330,7 @@ Partial Friend NotInheritable Class GraphForm
             graphic.Dispose()
 
         Catch ex As Exception
+            p_graph_old = Nothing
         End Try
 
     End Sub

@@ -198,6 +198,8 @@ Partial Public Class LanreTec
             svrprov.TypeFilterLevel = System.Runtime.Serialization.Formatters.TypeFilterLevel.Full
 
             props("port") = "1554"
+            'Clients on this machine only: the server takes every call unauthenticated.
+            props("bindTo") = "127.0.0.1"
             props("name") = "serverint0"
 
             Dim chan As HttpChannel = New HttpChannel(props, clntprov, svrprov)
@@ -210,7 +212,7 @@ Partial Public Class LanreTec
 
             'These handlers let the server update the GUI
             serverint0.Subscribe(New OvenCommServer.TemperatureHandler(AddressOf TempHighChange))
-            serverint0.Subscribe(New OvenCommServer.OptionCodeHandler(AddressOf SetOptionCode))
+            serverint0.Subscribe(New OvenCommServer.OptionCodeHandler(AddressOf SetOptionCodeInvoke))
             serverint0.Subscribe(New OvenCommServer.ConnectHandler(AddressOf ConnectOvenInvoke))
             serverint0.Subscribe(New OvenCommServer.DisconnectHandler(AddressOf DisconnectOvenInvoke))
             serverint0.Subscribe(New OvenCommServer.LockUiHandler(AddressOf LockUi))
@@ -253,6 +255,11 @@ Partial Public Class LanreTec
     Private Sub DisconnectOven_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DisconnectOvenButton.Click
         'Disconnect Oven COM port
         DisconnectOvenCOM()
+    End Sub
+    Private Sub SetOptionCodeInvoke(ByVal code As String)
+        'Invokes
+        Dim d As New StringInvoker(AddressOf SetOptionCode)
+        Me.Invoke(d, New Object() {code})
     End Sub
     Private Sub ConnectOvenInvoke(ByVal port As String)
         'Invokes
@@ -872,7 +879,7 @@ Partial Public Class LanreTec
 
         'Wait for tag monitor
         If ColIdInstance IsNot Nothing Then
-            Do While Not ColIdInstance.IsRunning()
+            Do While ColIdInstance.IsRunning()
                 Application.DoEvents()
             Loop
         End If

@@ -8,9 +8,8 @@ Friend NotInheritable Class OptionsForm
             SettingsAccess.GetSettings().CyclicTestMode = Me.CyclicTestCheck.Checked
             SettingsAccess.GetSettings().ExpertMode = Me.ExpertModeCheck.Checked
 
-            ' CUInt and CInt throw on empty, non-numeric or out-of-range text; the empty Catch
-            ' then skips Save and Close, so the dialog stays open, while the check box values
-            ' above are already set.
+            ' CUInt and CInt throw on empty, non-numeric or out-of-range text; the Catch then
+            ' skips Save and Close and tells why, so the dialog stays open for a correction.
             SettingsAccess.GetSettings().TestCycleTime = CUInt(Me.TestCycleTimeBox.Text)
             SettingsAccess.GetSettings().COMLogLevel = CInt(Me.ComLogLevelBox.Text)
             SettingsAccess.GetSettings().ServerLogLevel = CInt(Me.ServerLogLevelBox.Text)
@@ -22,7 +21,7 @@ Friend NotInheritable Class OptionsForm
             Me.Close()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 

@@ -11,8 +11,12 @@ Friend NotInheritable Class ParameterForm
     Dim row(2) As Object
     System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
     ApplicationHost.GetInstance().GetController().GetMonitor().Stop()
-    ApplicationHost.GetInstance().GetController().Log.ReadAll()
-    ApplicationHost.GetInstance().GetController().GetMonitor().Start()
+    Try
+      ApplicationHost.GetInstance().GetController().Log.ReadAll()
+    Finally
+      ApplicationHost.GetInstance().GetController().GetMonitor().Start()
+      System.Windows.Forms.Cursor.Current = Cursors.Default
+    End Try
     ParmList.Rows.Clear()
     ' Mono raises CellValueChanged for the cells of added rows, which are no edits.
     RemoveHandler ParmList.CellValueChanged, AddressOf ParmList_CellValueChanged

@@ -75,12 +75,13 @@ Public NotInheritable Class TagMonitor
           End If
       End Select
     Catch ex As Exception
-      ' Exceptions end the step here; the message is appended to _tagText and the event below
-      ' still fires.
+      ' Exceptions end the step here as a failed one; the message is appended to _tagText and the
+      ' event below still fires.
+      _success = False
       _tagText += ex.Message & Environment.NewLine
     End Try
-    ' Raised on every pass, even after an exception, with the last success value; _success is not
-    ' reset between passes.
+    ' Raised on every pass, even after an exception; _success is not reset between passes that
+    ' neither read nor write.
     RaiseEvent TagChanged(Me, New TagEventArgs(_success, _state))
   End Sub
 

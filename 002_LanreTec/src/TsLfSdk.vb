@@ -305,7 +305,7 @@ Public Module TsLfSdk
     Public Function TSLF_Write_FSK37Bit(ByVal Index As Int32, ByVal Adr As Int32, ByVal group As Int32, ByVal SetGetFlag As Int32, ByVal bList As Int32) As Int32
     End Function
 
-    <DllImport("TS_LF_SDK.DLL", EntryPoint:="TSLF_Write_FSK37Bit", CharSet:=CharSet.Ansi, ExactSpelling:=True, SetLastError:=True)> _
+    <DllImport("TS_LF_SDK.DLL", EntryPoint:="TSLF_Write_FSK37BitHuge", CharSet:=CharSet.Ansi, ExactSpelling:=True, SetLastError:=True)> _
     Public Function TSLF_Write_FSK37Bit(ByVal Index As Int32, ByVal Adr As Int32, <[In]()> ByRef Data As Byte, ByVal Length As Int32, ByVal bList As Int32) As Int32
     End Function
 

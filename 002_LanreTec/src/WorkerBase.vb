@@ -17,9 +17,9 @@ Public MustInherit Class WorkerBase
   End Sub 'start the thread
 
   Private Sub RunWorker()
-    _threadIsRunning = False
-    DoWork()
     _threadIsRunning = True
+    DoWork()
+    _threadIsRunning = False
   End Sub 'wrapper for the Main procedure in the child object 
 
   ''' <summary>

@@ -118,7 +118,7 @@ Partial Class dlgTagEditor
         'UseCountCaption
         '
         Me.UseCountCaption.AutoSize = True
-        Me.UseCountCaption.Location = New System.Drawing.Point(23, 74)
+        Me.UseCountCaption.Location = New System.Drawing.Point(23, 22)
         Me.UseCountCaption.Name = "Label15"
         Me.UseCountCaption.Size = New System.Drawing.Size(38, 13)
         Me.UseCountCaption.TabIndex = 4
@@ -154,20 +154,20 @@ Partial Class dlgTagEditor
         'UseCyclesCaption
         '
         Me.UseCyclesCaption.AutoSize = True
-        Me.UseCyclesCaption.Location = New System.Drawing.Point(23, 48)
+        Me.UseCyclesCaption.Location = New System.Drawing.Point(23, 74)
         Me.UseCyclesCaption.Name = "Label16"
         Me.UseCyclesCaption.Size = New System.Drawing.Size(44, 13)
         Me.UseCyclesCaption.TabIndex = 2
-        Me.UseCyclesCaption.Text = "Minutes"
+        Me.UseCyclesCaption.Text = "Cycles"
         '
         'UseMinutesCaption
         '
         Me.UseMinutesCaption.AutoSize = True
-        Me.UseMinutesCaption.Location = New System.Drawing.Point(23, 22)
+        Me.UseMinutesCaption.Location = New System.Drawing.Point(23, 48)
         Me.UseMinutesCaption.Name = "Label17"
         Me.UseMinutesCaption.Size = New System.Drawing.Size(35, 13)
         Me.UseMinutesCaption.TabIndex = 0
-        Me.UseMinutesCaption.Text = ""
+        Me.UseMinutesCaption.Text = "Minutes"
         '
         'UseMinutesBox
         '

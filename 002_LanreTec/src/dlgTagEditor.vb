@@ -14,7 +14,7 @@ Public Class dlgTagEditor
             ApplicationHost.Instance().Controller().PendingData.InnerDiam = PreInnerDiamBox.Text
             ' OuterDiam is kept as the box value times 1000, so "1.6" is queued as 1600. The
             ' string-to-number conversion throws on non-numeric text, and the Catch below then
-            ' skips every field after this one.
+            ' skips every field after this one and the write.
             ApplicationHost.Instance().Controller().PendingData.OuterDiam = PreOuterDiamBox.Text * 1000
             ApplicationHost.Instance().Controller().PendingData.Length = PreLengthBox.Text
             ApplicationHost.Instance().Controller().PendingData.BeadType = PreBeadTypeBox.Text
@@ -25,11 +25,10 @@ Public Class dlgTagEditor
 
             SettingsAccess.GetSettings().Save()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End Try
 
-        ' This runs outside the Try, so it is set even when only some of the fields above were
-        ' assigned.
         ApplicationHost.Instance().Controller().DataChanged = True
 
     End Sub
@@ -82,8 +81,7 @@ Public Class dlgTagEditor
     End Sub
 
     ''' <summary>
-    ''' If a field fails to convert, the fields before it are already in the settings but Save is
-    ''' not reached.
+    ''' If a field fails to convert, Save is not reached and the user is told why.
     ''' </summary>
     Private Sub SavePresets()
 
@@ -100,7 +98,7 @@ Public Class dlgTagEditor
             SettingsAccess.GetSettings().PreUserID = PreUserIdBox.Text
             SettingsAccess.GetSettings().Save()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
