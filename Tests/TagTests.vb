@@ -56,17 +56,17 @@ Public Class TagTests
         Assert.Equal(LanreTec.TagMonitor.TagState.tag_in_range, e.GetState())
         Assert.True(e.IsFlagged())
         Assert.Equal(1234UI, _pending.TagMatchValue)
-        Assert.Equal("20240131", _current.Label)
-        Assert.Equal(250UI, _current.Offset)
+        Assert.Equal("20240131", _current.PullDate)
+        Assert.Equal(250UI, _current.InnerDiam)
 
-        _pending.Description = "Column A"
-        _pending.MinValue = 42
-        _pending.Precision += 1UI
+        _pending.UserLbl = "Column A"
+        _pending.UserID = 42
+        _pending.UseCycles += 1UI
         e = Tick(LanreTec.TagMonitor.TagState.tag_in_range, True, True)
         Assert.True(e.IsFlagged())
-        Assert.Equal("Column A", _current.Description)
-        Assert.Equal(42UI, _current.MinValue)
-        Assert.Equal(8UI, _current.Precision)
+        Assert.Equal("Column A", _current.UserLbl)
+        Assert.Equal(42UI, _current.UserID)
+        Assert.Equal(8UI, _current.UseCycles)
         Assert.Equal(8UI, BitConverter.ToUInt32(IO.File.ReadAllBytes(_tagFile), 80))
 
         _counter.DisconnectComPort(Nothing)
@@ -96,7 +96,7 @@ Public Class TagTests
         LayTag(1234)
         Tick(LanreTec.TagMonitor.TagState.no_tag)
         Dim other As Byte() = LayTag(5678)
-        _pending.MinValue = 42
+        _pending.UserID = 42
         Dim e As LanreTec.TagEventArgs = Tick(LanreTec.TagMonitor.TagState.tag_in_range, True, False)
         Assert.Equal(LanreTec.TagMonitor.TagState.no_tag, e.GetState())
         Assert.Equal(other, IO.File.ReadAllBytes(_tagFile))

@@ -31,7 +31,7 @@ Friend NotInheritable Class ApplicationHost
         Return Window()
     End Function
 
-    'The tag editor's view: PendingData under the column's names, DataChanged, SyncPending
+    'The tag editor's view: PendingData, DataChanged, SyncPending
     Friend Function Controller() As TagEditorController
         Return New TagEditorController(Window())
     End Function
@@ -57,9 +57,9 @@ Friend NotInheritable Class TagEditorController
         _window = window
     End Sub
 
-    Friend ReadOnly Property PendingData As PendingColumnData
+    Friend ReadOnly Property PendingData As ParameterSet
         Get
-            Return New PendingColumnData(_window.PendingData)
+            Return _window.PendingData
         End Get
     End Property
 
@@ -78,79 +78,6 @@ Friend NotInheritable Class TagEditorController
         End Get
         Set(ByVal value As Boolean)
             _window.SyncPending = value
-        End Set
-    End Property
-End Class
-
-''' <summary>
-''' The pending tag data under the column's names, paired with the ParameterSet fields as
-''' LanreTec.NotifyColState and ColUseDataChanged pair them.
-''' </summary>
-Friend NotInheritable Class PendingColumnData
-    Private ReadOnly _data As ParameterSet
-
-    Friend Sub New(ByVal data As ParameterSet)
-        _data = data
-    End Sub
-
-    Friend WriteOnly Property PullDate As String
-        Set(ByVal value As String)
-            _data.Label = value
-        End Set
-    End Property
-    Friend WriteOnly Property InnerDiam As UInteger
-        Set(ByVal value As UInteger)
-            _data.Offset = value
-        End Set
-    End Property
-    Friend WriteOnly Property OuterDiam As UInteger
-        Set(ByVal value As UInteger)
-            _data.Length = value
-        End Set
-    End Property
-    Friend WriteOnly Property Length As UInteger
-        Set(ByVal value As UInteger)
-            _data.Flags = value
-        End Set
-    End Property
-    Friend WriteOnly Property BeadType As String
-        Set(ByVal value As String)
-            _data.Comment = value
-        End Set
-    End Property
-    Friend WriteOnly Property BeadSize As UInteger
-        Set(ByVal value As UInteger)
-            _data.Checksum = value
-        End Set
-    End Property
-    Friend WriteOnly Property OperatorID As String
-        Set(ByVal value As String)
-            _data.Unit = value
-        End Set
-    End Property
-    Friend WriteOnly Property UserLbl As String
-        Set(ByVal value As String)
-            _data.Description = value
-        End Set
-    End Property
-    Friend WriteOnly Property UserID As UInteger
-        Set(ByVal value As UInteger)
-            _data.MinValue = value
-        End Set
-    End Property
-    Friend WriteOnly Property UseCount As UInteger
-        Set(ByVal value As UInteger)
-            _data.DefaultValue = value
-        End Set
-    End Property
-    Friend WriteOnly Property UseMinutes As UInteger
-        Set(ByVal value As UInteger)
-            _data.Step = value
-        End Set
-    End Property
-    Friend WriteOnly Property UseCycles As UInteger
-        Set(ByVal value As UInteger)
-            _data.Precision = value
         End Set
     End Property
 End Class

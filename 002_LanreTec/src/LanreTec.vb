@@ -482,7 +482,7 @@ Partial Public Class LanreTec
                     temp6warningcount = 0
                     PrintUpDown1 = False
                     PrintUpDown2 = False
-                    PendingData.Precision += 1UI
+                    PendingData.UseCycles += 1UI
                     SyncPending = True
 
                     If Math.Abs(Dispd1 - serverint0.NormTemp) < 1 Then
@@ -528,7 +528,7 @@ Partial Public Class LanreTec
 
             TimerUseParams += 1UI
             If TimerUseParams > 300 Then
-                PendingData.Step += 5UI
+                PendingData.UseMinutes += 5UI
                 SyncPending = True
                 TimerUseParams = 0
             End If
@@ -609,9 +609,9 @@ Partial Public Class LanreTec
         'Update temperature graph
         mscount += 1
         Dim COData1 As COData = New COData(mscount, Now, OvenAllDataReceived, serverint0.RegulatorOn, COTemp, mv1, sp1, sp2, Dispd1,
-                Dispi1, mv2, pv1, CurrentCO, CurrentData.TagMatchValue, CurrentData.ReadCount, CurrentData.Version, CurrentData.Label,
-                CurrentData.Offset, CurrentData.Length, CurrentData.Flags, CurrentData.Comment, CurrentData.Checksum, CurrentData.Unit,
-                CurrentData.Description, CurrentData.MinValue, CurrentData.DefaultValue, CurrentData.Step, CurrentData.Precision)
+                Dispi1, mv2, pv1, CurrentCO, CurrentData.TagMatchValue, CurrentData.SonationID, CurrentData.Version, CurrentData.PullDate,
+                CurrentData.InnerDiam, CurrentData.OuterDiam, CurrentData.Length, CurrentData.BeadType, CurrentData.BeadSize, CurrentData.OperatorID,
+                CurrentData.UserLbl, CurrentData.UserID, CurrentData.UseCount, CurrentData.UseMinutes, CurrentData.UseCycles)
         DataQueue.Enqueue(COData1)
 
         'Display queue length
@@ -1091,28 +1091,28 @@ Partial Public Class LanreTec
 
             LedRadioButton.Checked = True
 
-            PullDateBox.Text = CurrentData.Label
-            InnerDiam.Text = CStr(CurrentData.Offset)
-            OuterDiameterBox.Text = CStr(CurrentData.Length / 1000)
-            LengthBox.Text = CStr(CurrentData.Flags)
-            BeadTypeBox.Text = CurrentData.Comment
-            BeadSizeBox.Text = CStr(CurrentData.Checksum)
-            OperatorIdBox.Text = CurrentData.Unit
-            UserLabelBox.Text = CurrentData.Description
-            UserIdBox.Text = CStr(CurrentData.MinValue)
-            UseCountBox.Text = CStr(CurrentData.DefaultValue)
-            UseMinutesBox.Text = CStr(CurrentData.Step)
-            UseCyclesBox.Text = CStr(CurrentData.Precision)
+            PullDateBox.Text = CurrentData.PullDate
+            InnerDiam.Text = CStr(CurrentData.InnerDiam)
+            OuterDiameterBox.Text = CStr(CurrentData.OuterDiam / 1000)
+            LengthBox.Text = CStr(CurrentData.Length)
+            BeadTypeBox.Text = CurrentData.BeadType
+            BeadSizeBox.Text = CStr(CurrentData.BeadSize)
+            OperatorIdBox.Text = CurrentData.OperatorID
+            UserLabelBox.Text = CurrentData.UserLbl
+            UserIdBox.Text = CStr(CurrentData.UserID)
+            UseCountBox.Text = CStr(CurrentData.UseCount)
+            UseMinutesBox.Text = CStr(CurrentData.UseMinutes)
+            UseCyclesBox.Text = CStr(CurrentData.UseCycles)
 
             Dim bdsz As String
 
-            bdsz = CStr(IIf(CurrentData.Comment.Length > 0, CurrentData.Comment & " ", String.Empty))
+            bdsz = CStr(IIf(CurrentData.BeadType.Length > 0, CurrentData.BeadType & " ", String.Empty))
 
             'Display column information
-            ColumnMainStatusLabel.Text = "Length " & CStr(CurrentData.Flags) & " cm " & CStr(CurrentData.Offset) & " mm ID " & bdsz & CStr(CurrentData.Checksum) & " micron"
+            ColumnMainStatusLabel.Text = "Length " & CStr(CurrentData.Length) & " cm " & CStr(CurrentData.InnerDiam) & " mm ID " & bdsz & CStr(CurrentData.BeadSize) & " micron"
 
             'Display data for column use
-            ColumnDataStatusLabel.Text = Format(CurrentData.TagMatchValue, "dd/MM/yyyy") & "/" & CStr(CurrentData.ReadCount) & "/" & CStr(CurrentData.Version) & "/" & Format(CurrentData.MaxValue, "dd/MM/yyyy")
+            ColumnDataStatusLabel.Text = Format(CurrentData.TagMatchValue, "dd/MM/yyyy") & "/" & CStr(CurrentData.SonationID) & "/" & CStr(CurrentData.Version) & "/" & Format(CurrentData.Checksum, "dd/MM/yyyy")
             If ExtendedMode And My.Settings.ExpertMode Then
                 ColumnDataStatusLabel.Text = ColumnDataStatusLabel.Text & "/" & CStr(TimerUseParams)
             End If
@@ -1120,21 +1120,21 @@ Partial Public Class LanreTec
             'Update data on tag dialog
             With My.Forms.dlgTagEditor
                 .UniqueBox.Text = Format(CurrentData.TagMatchValue, "dd/MM/yyyy")
-                .ZaldadorIdBox.Text = CStr(CurrentData.ReadCount)
+                .ZaldadorIdBox.Text = CStr(CurrentData.SonationID)
                 .DataVersionBox.Text = CStr(CurrentData.Version)
-                .ChecksumBox.Text = Format(CurrentData.MaxValue, "dd/MM/yyyy")
-                .PullDateBox.Text = CurrentData.Label
-                .InnerDiamBox.Text = CStr(CurrentData.Offset)
-                .OuterDiamBox.Text = CStr(CurrentData.Length / 1000)
-                .LengthBox.Text = CStr(CurrentData.Flags)
-                .BeadTypeBox.Text = CurrentData.Comment
-                .BeadSizeBox.Text = CStr(CurrentData.Checksum)
-                .OperatorIdBox.Text = CurrentData.Unit
-                .UserLabelBox.Text = CurrentData.Description
-                .UserIdBox.Text = CStr(CurrentData.MinValue)
-                .UseCountBox.Text = CStr(CurrentData.DefaultValue)
-                .UseMinutesBox.Text = CStr(CurrentData.Step)
-                .UseCyclesBox.Text = CStr(CurrentData.Precision)
+                .ChecksumBox.Text = Format(CurrentData.Checksum, "dd/MM/yyyy")
+                .PullDateBox.Text = CurrentData.PullDate
+                .InnerDiamBox.Text = CStr(CurrentData.InnerDiam)
+                .OuterDiamBox.Text = CStr(CurrentData.OuterDiam / 1000)
+                .LengthBox.Text = CStr(CurrentData.Length)
+                .BeadTypeBox.Text = CurrentData.BeadType
+                .BeadSizeBox.Text = CStr(CurrentData.BeadSize)
+                .OperatorIdBox.Text = CurrentData.OperatorID
+                .UserLabelBox.Text = CurrentData.UserLbl
+                .UserIdBox.Text = CStr(CurrentData.UserID)
+                .UseCountBox.Text = CStr(CurrentData.UseCount)
+                .UseMinutesBox.Text = CStr(CurrentData.UseMinutes)
+                .UseCyclesBox.Text = CStr(CurrentData.UseCycles)
             End With
 
         Else
@@ -1224,15 +1224,15 @@ Partial Public Class LanreTec
 
         If Line = PendingData.TagMatchValue Then
             'Write new data
-            PendingData.Label = colCOColData.PullDate
-            PendingData.Offset = colCOColData.InnerDiam
-            PendingData.Length = colCOColData.OuterDiam
-            PendingData.Flags = colCOColData.Length
-            PendingData.Comment = colCOColData.BeadType
-            PendingData.Checksum = colCOColData.BeadSize
-            PendingData.Unit = colCOColData.OperatorID
-            PendingData.Description = colCOColData.UserLbl
-            PendingData.MinValue = colCOColData.UserID
+            PendingData.PullDate = colCOColData.PullDate
+            PendingData.InnerDiam = colCOColData.InnerDiam
+            PendingData.OuterDiam = colCOColData.OuterDiam
+            PendingData.Length = colCOColData.Length
+            PendingData.BeadType = colCOColData.BeadType
+            PendingData.BeadSize = colCOColData.BeadSize
+            PendingData.OperatorID = colCOColData.OperatorID
+            PendingData.UserLbl = colCOColData.UserLbl
+            PendingData.UserID = colCOColData.UserID
 
             DataChanged = True
         Else
@@ -1246,9 +1246,9 @@ Partial Public Class LanreTec
 
         If Line = PendingData.TagMatchValue Then
             'Write new data
-            PendingData.DefaultValue = colusedata.Count
-            PendingData.Step = colusedata.Minutes
-            PendingData.Precision = colusedata.Cycles
+            PendingData.UseCount = colusedata.Count
+            PendingData.UseMinutes = colusedata.Minutes
+            PendingData.UseCycles = colusedata.Cycles
 
             SyncPending = True
         Else
@@ -1260,7 +1260,7 @@ Partial Public Class LanreTec
     Private Sub ColTagCountChanged(ByVal Line As UInteger, ByVal count As UInteger)
         'Tag reusage count change only
         If Line = PendingData.TagMatchValue Then
-            PendingData.DefaultValue = count
+            PendingData.UseCount = count
             SyncPending = True
         Else
             'Obsolete key
@@ -1346,7 +1346,7 @@ Partial Public Class LanreTec
                                 & Environment.NewLine & "Use count: " & UseCountBox.Text _
                                 & Environment.NewLine & "Use minutes: " & UseMinutesBox.Text _
                                 & Environment.NewLine & "Use cycles: " & UseCyclesBox.Text _
-                                & Environment.NewLine & "Tag data:  " & Format(CurrentData.TagMatchValue, "dd/MM/yyyy") & "/" & CStr(CurrentData.ReadCount) _
+                                & Environment.NewLine & "Tag data:  " & Format(CurrentData.TagMatchValue, "dd/MM/yyyy") & "/" & CStr(CurrentData.SonationID) _
                                 & Environment.NewLine & "Tag version: " & CStr(CurrentData.Version) _
                                 & Environment.NewLine)
 

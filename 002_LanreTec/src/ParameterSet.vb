@@ -4,25 +4,25 @@
 ''' </summary>
 Public NotInheritable Class ParameterSet
   Public TagMatchValue As UInteger
-  Public ReadCount As UInteger
+  Public SonationID As UInteger
   Public ReadOnly Version As UInteger = 1  'A fixed value
-  Public Label As String
-  Public Offset As UInteger
+  Public PullDate As String
+  Public InnerDiam As UInteger
+  Public OuterDiam As UInteger
   Public Length As UInteger
-  Public Flags As UInteger
-  Public Comment As String
+  Public BeadType As String
+  Public BeadSize As UInteger
+  Public OperatorID As String
+  Public UserLbl As String
+  Public UserID As UInteger
   Public Checksum As UInteger
-  Public Unit As String
-  Public Description As String
-  Public MinValue As UInteger
-  Public MaxValue As UInteger
-  Public DefaultValue As UInteger
-  Public [Step] As UInteger
-  Public Precision As UInteger
+  Public UseCount As UInteger
+  Public UseMinutes As UInteger
+  Public UseCycles As UInteger
 
-  'The tag's 4-byte blocks: 0 TagMatchValue (the tag's identity), 1 ReadCount, 2 MaxValue,
-  '3-4 Label, 5 Offset, 6 Length, 7 Flags, 8-9 Comment, 10 Checksum, 11-12 Unit,
-  '13-16 Description, 17 MinValue, 18 DefaultValue, 19 Step, 20 Precision
+  'The tag's 4-byte blocks: 0 TagMatchValue (the tag's identity), 1 SonationID, 2 Checksum,
+  '3-4 PullDate, 5 InnerDiam, 6 OuterDiam, 7 Length, 8-9 BeadType, 10 BeadSize, 11-12 OperatorID,
+  '13-16 UserLbl, 17 UserID, 18 UseCount, 19 UseMinutes, 20 UseCycles
   Private Const TagBlocks As Integer = 21
 
   Public Function Update(counter As TagCounter, ByRef text As String) As Boolean
@@ -30,35 +30,35 @@ Public NotInheritable Class ParameterSet
     Dim b() As Byte = counter.ReadBlocks(0, TagBlocks, text)
     If b Is Nothing Then Return False
     TagMatchValue = BitConverter.ToUInt32(b, 0)
-    ReadCount = BitConverter.ToUInt32(b, 4)
-    MaxValue = BitConverter.ToUInt32(b, 8)
-    Label = GetString(b.Skip(12).Take(8).ToArray())
-    Offset = BitConverter.ToUInt32(b, 20)
-    Length = BitConverter.ToUInt32(b, 24)
-    Flags = BitConverter.ToUInt32(b, 28)
-    Comment = GetString(b.Skip(32).Take(8).ToArray())
-    Checksum = BitConverter.ToUInt32(b, 40)
-    Unit = GetString(b.Skip(44).Take(8).ToArray())
-    Description = GetString(b.Skip(52).Take(16).ToArray())
-    MinValue = BitConverter.ToUInt32(b, 68)
-    DefaultValue = BitConverter.ToUInt32(b, 72)
-    [Step] = BitConverter.ToUInt32(b, 76)
-    Precision = BitConverter.ToUInt32(b, 80)
+    SonationID = BitConverter.ToUInt32(b, 4)
+    Checksum = BitConverter.ToUInt32(b, 8)
+    PullDate = GetString(b.Skip(12).Take(8).ToArray())
+    InnerDiam = BitConverter.ToUInt32(b, 20)
+    OuterDiam = BitConverter.ToUInt32(b, 24)
+    Length = BitConverter.ToUInt32(b, 28)
+    BeadType = GetString(b.Skip(32).Take(8).ToArray())
+    BeadSize = BitConverter.ToUInt32(b, 40)
+    OperatorID = GetString(b.Skip(44).Take(8).ToArray())
+    UserLbl = GetString(b.Skip(52).Take(16).ToArray())
+    UserID = BitConverter.ToUInt32(b, 68)
+    UseCount = BitConverter.ToUInt32(b, 72)
+    UseMinutes = BitConverter.ToUInt32(b, 76)
+    UseCycles = BitConverter.ToUInt32(b, 80)
     Return True
   End Function
 
   Public Sub Update(other As ParameterSet)
     'Copy the other set
-    TagMatchValue = other.TagMatchValue : ReadCount = other.ReadCount : MaxValue = other.MaxValue
-    Label = other.Label : Offset = other.Offset : Length = other.Length : Flags = other.Flags
-    Comment = other.Comment : Checksum = other.Checksum : Unit = other.Unit
-    Description = other.Description : MinValue = other.MinValue
-    DefaultValue = other.DefaultValue : [Step] = other.Step : Precision = other.Precision
+    TagMatchValue = other.TagMatchValue : SonationID = other.SonationID : Checksum = other.Checksum
+    PullDate = other.PullDate : InnerDiam = other.InnerDiam : OuterDiam = other.OuterDiam : Length = other.Length
+    BeadType = other.BeadType : BeadSize = other.BeadSize : OperatorID = other.OperatorID
+    UserLbl = other.UserLbl : UserID = other.UserID
+    UseCount = other.UseCount : UseMinutes = other.UseMinutes : UseCycles = other.UseCycles
   End Sub
 
   Public Sub Update()
     'Clear the set
-    Update(New ParameterSet With {.Label = String.Empty, .Comment = String.Empty, .Unit = String.Empty, .Description = String.Empty})
+    Update(New ParameterSet With {.PullDate = String.Empty, .BeadType = String.Empty, .OperatorID = String.Empty, .UserLbl = String.Empty})
   End Sub
 
   Public Function ComputeMatchValue(counter As TagCounter, ByRef text As String) As UInteger
@@ -71,16 +71,16 @@ Public NotInheritable Class ParameterSet
   Public Function ProcessPrimary(counter As TagCounter, ByRef text As String) As Boolean
     'Write the column data, blocks 3 to 17
     Dim b(59) As Byte
-    Put(b, 0, 2, Label) : Put(b, 2, Offset) : Put(b, 3, Length) : Put(b, 4, Flags)
-    Put(b, 5, 2, Comment) : Put(b, 7, Checksum) : Put(b, 8, 2, Unit) : Put(b, 10, 4, Description)
-    Put(b, 14, MinValue)
+    Put(b, 0, 2, PullDate) : Put(b, 2, InnerDiam) : Put(b, 3, OuterDiam) : Put(b, 4, Length)
+    Put(b, 5, 2, BeadType) : Put(b, 7, BeadSize) : Put(b, 8, 2, OperatorID) : Put(b, 10, 4, UserLbl)
+    Put(b, 14, UserID)
     Return counter.WriteBlocks(3, b, text)
   End Function
 
   Public Function ProcessSecondary(counter As TagCounter, ByRef text As String) As Boolean
     'Write the use data, blocks 18 to 20
     Dim b(11) As Byte
-    Put(b, 0, DefaultValue) : Put(b, 1, [Step]) : Put(b, 2, Precision)
+    Put(b, 0, UseCount) : Put(b, 1, UseMinutes) : Put(b, 2, UseCycles)
     Return counter.WriteBlocks(18, b, text)
   End Function
 
