@@ -218,7 +218,7 @@ Partial Public Class LanreTec
             serverint0.Subscribe(New OvenCommServer.LockUiHandler(AddressOf LockUi))
             serverint0.Subscribe(New OvenCommServer.RegOnHandler(AddressOf StartRegulator))
             serverint0.Subscribe(New OvenCommServer.RegOffHandler(AddressOf StopRegulator))
-            serverint0.Subscribe(New OvenCommServer.ColDataHandler(AddressOf ColUseDataChanged))
+            serverint0.Subscribe(New OvenCommServer.ColDataHandler(AddressOf ColDataChanged))
             serverint0.Subscribe(New OvenCommServer.UseDataHandler(AddressOf ColTagDataChanged))
             serverint0.Subscribe(New OvenCommServer.UseCountHandler(AddressOf ColTagCountChanged))
             serverint0.Subscribe(New OvenCommServer.TcTiltPosHandler(AddressOf SetTiltParameters))
@@ -355,7 +355,7 @@ Partial Public Class LanreTec
 #End Region
 
 #Region "DisplayData"
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
+    Private Sub PollTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
 
         'Decode and display incoming data
         If OvenSerialPort.IsOpen Then
@@ -1219,7 +1219,7 @@ Partial Public Class LanreTec
         End If
 
     End Sub
-    Private Sub ColUseDataChanged(ByVal Line As UInteger, ByVal colCOColData As COColData)
+    Private Sub ColDataChanged(ByVal Line As UInteger, ByVal colCOColData As COColData)
         'Actions for column data change
 
         If Line = PendingData.TagMatchValue Then
