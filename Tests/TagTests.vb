@@ -54,7 +54,7 @@ Public Class TagTests
 
         Dim e As LanreTec.TagEventArgs = Tick(LanreTec.TagMonitor.TagState.no_tag)
         Assert.Equal(LanreTec.TagMonitor.TagState.tag_in_range, e.GetState())
-        Assert.True(e.IsFlagged())
+        Assert.True(e.Succeeded())
         Assert.Equal(1234UI, _pending.TagMatchValue)
         Assert.Equal("20240131", _current.PullDate)
         Assert.Equal(250UI, _current.InnerDiam)
@@ -63,7 +63,7 @@ Public Class TagTests
         _pending.UserID = 42
         _pending.UseCycles += 1UI
         e = Tick(LanreTec.TagMonitor.TagState.tag_in_range, True, True)
-        Assert.True(e.IsFlagged())
+        Assert.True(e.Succeeded())
         Assert.Equal("Column A", _current.UserLbl)
         Assert.Equal(42UI, _current.UserID)
         Assert.Equal(8UI, _current.UseCycles)
@@ -107,7 +107,7 @@ Public Class TagTests
         LayTag(1234, 1)
         Dim e As LanreTec.TagEventArgs = Tick(LanreTec.TagMonitor.TagState.no_tag)
         Assert.Equal(LanreTec.TagMonitor.TagState.tag_in_range, e.GetState())
-        Assert.False(e.IsFlagged())
+        Assert.False(e.Succeeded())
         Assert.Equal(0UI, _current.TagMatchValue)
     End Sub
 

@@ -1075,15 +1075,15 @@ Partial Public Class LanreTec
     Private Sub ColTagChanged(ByVal sender As Object, ByVal e As TagEventArgs)
         'Invokes
         Dim d As New TagStateInvoker(AddressOf NotifyColState)
-        Me.Invoke(d, New Object() {e.IsFlagged(), e.GetState()})
+        Me.Invoke(d, New Object() {e.Succeeded(), e.GetState()})
     End Sub
 
-    Private Sub NotifyColState(ByVal StartTag As Boolean, ByVal Action As TagMonitor.TagState)
+    Private Sub NotifyColState(ByVal Success As Boolean, ByVal State As TagMonitor.TagState)
         'Callback triggered by state change - show tag information
 
         StatusTimer.Start()
 
-        ColNowInRangeStatus = Action
+        ColNowInRangeStatus = State
 
         If ColNowInRangeStatus = TagMonitor.TagState.tag_in_range Then
             'Tag in range
@@ -1353,12 +1353,12 @@ Partial Public Class LanreTec
     End Sub
 
     'Delegate declarations
-    Private Delegate Sub StringInvoker(ByVal p0 As String)
+    Private Delegate Sub StringInvoker(ByVal value As String)
     Private Delegate Sub VoidInvoker()
     Friend Structure QueuedMessage
         Friend Code As Integer
         Friend Text As String
     End Structure
-    Private Delegate Sub TagStateInvoker(ByVal p0 As Boolean, ByVal p1 As TagMonitor.TagState)
+    Private Delegate Sub TagStateInvoker(ByVal success As Boolean, ByVal state As TagMonitor.TagState)
     Private Delegate Sub RefreshInvoker()
 End Class

@@ -12,9 +12,9 @@ Public NotInheritable Class TagEventArgs
   End Sub
 
   ''' <summary>
-  ''' Returns the success value passed to the constructor; there is no separate flag.
+  ''' Returns the success value passed to the constructor.
   ''' </summary>
-  Public Function IsFlagged() As Boolean
+  Public Function Succeeded() As Boolean
     Return _success
   End Function
 
