@@ -1,8 +1,8 @@
 ''' <summary>
-''' Passed to TagMonitor, which polls it for tags; _maxIndex starts at zero.
+''' Passed to TagMonitor, which polls it for tags; _readerIndex starts at zero.
 ''' </summary>
 Public NotInheritable Class TagCounter
-  Dim _maxIndex As Integer = 0
+  Dim _readerIndex As Integer = 0
 
   Public Function GetComPorts() As String()
     'Device names of the readers on COM ports
@@ -12,35 +12,35 @@ Public NotInheritable Class TagCounter
   End Function
 
   Public Function ConnectComPort(port As String, ByRef text As String) As Boolean
-    'Open the reader; _maxIndex holds its index while it is open
+    'Open the reader; _readerIndex holds its index while it is open
     Dim name() As Byte = GetBytes(port & Chr(0))
     Dim result As Integer = TSLF_Open(name(0), 9600, 0, 1000)
     If result <= 0 Then
       text &= "Column port error " & CStr(result) & Environment.NewLine
       Return False
     End If
-    _maxIndex = result
+    _readerIndex = result
     Return True
   End Function
 
   Public Sub DisconnectComPort(ByRef text As String)
-    If Not Failed(TSLF_Close(_maxIndex), text) Then text &= "Disconnected from column port" & Environment.NewLine
-    _maxIndex = 0
+    If Not Failed(TSLF_Close(_readerIndex), text) Then text &= "Disconnected from column port" & Environment.NewLine
+    _readerIndex = 0
   End Sub
 
   Public Function IsOpen() As Boolean
-    Return _maxIndex > 0
+    Return _readerIndex > 0
   End Function
 
   Public Sub SetDataAvailable(available As Boolean)
     'The reader's output tells that tag data is available
-    TSLF_SetIO(_maxIndex, 0, CInt(IIf(available, 1, 0)))
+    TSLF_SetIO(_readerIndex, 0, CInt(IIf(available, 1, 0)))
   End Sub
 
   Public Function TryGetTag(ByRef text As String) As Boolean
     'Is a tag in range of the reader?
     Dim uid As New ByteBuffer
-    Return Not Failed(TSLF_UID_Request(_maxIndex, 0, uid.Bytes(0), uid.Bytes.Length), text)
+    Return Not Failed(TSLF_UID_Request(_readerIndex, 0, uid.Bytes(0), uid.Bytes.Length), text)
   End Function
 
   Friend Function ReadBlocks(first As Integer, count As Integer, ByRef text As String) As Byte()
@@ -48,7 +48,7 @@ Public NotInheritable Class TagCounter
     Dim data(count * 4 - 1) As Byte
     Dim block As New ByteBuffer
     For i As Integer = 0 To count - 1
-      If Failed(TSLF_Read(_maxIndex, first + i, 0, block.Bytes(0), block.Bytes.Length), text) Then Return Nothing
+      If Failed(TSLF_Read(_readerIndex, first + i, 0, block.Bytes(0), block.Bytes.Length), text) Then Return Nothing
       block.Bytes.CopyTo(data, i * 4)
     Next
     Return data
@@ -59,7 +59,7 @@ Public NotInheritable Class TagCounter
     Dim block As New ByteBuffer
     For i As Integer = 0 To data.Length \ 4 - 1
       Array.Copy(data, i * 4, block.Bytes, 0, 4)
-      If Failed(TSLF_Write(_maxIndex, first + i, 0, block.Bytes(0), block.Bytes.Length, 0), text) Then Return False
+      If Failed(TSLF_Write(_readerIndex, first + i, 0, block.Bytes(0), block.Bytes.Length, 0), text) Then Return False
     Next
     Return True
   End Function
