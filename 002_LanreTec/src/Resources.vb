@@ -1,7 +1,7 @@
 Imports System.CodeDom.Compiler
 
 <HideModuleName(), GeneratedCode("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"), DebuggerNonUserCode()>
-Friend Module Resources2
+Friend Module Resources
 
   Private ResourceMan As Global.System.Resources.ResourceManager
 
@@ -13,7 +13,7 @@ Friend Module Resources2
   Friend Function GetResourceManager() As Global.System.Resources.ResourceManager
     ' Created lazily on the first call and cached, so later calls return the same manager.
     If Object.ReferenceEquals(ResourceMan, Nothing) Then
-      Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(StringResolver.ResolveString(1738884034), GetType(Resources2).Assembly)
+      Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(StringResolver.ResolveString(1738884034), GetType(Resources).Assembly)
       ResourceMan = temp
     End If
     Return ResourceMan
