@@ -143,8 +143,8 @@ Partial Public Class LanreTec
         'Load options parameters
         ApplyOptionCode(My.Settings.OptionCode)
 
-        serverint0.NormTemper = My.Settings.NormTemp
-        serverint0.HighTemper = My.Settings.HighTemp
+        serverint0.NormTemp = My.Settings.NormTemp
+        serverint0.HighTemp = My.Settings.HighTemp
         DisplayTemps()
 
         'Get list of available ports
@@ -601,8 +601,8 @@ Partial Public Class LanreTec
 
         'Display new min and max temperatures
         If UpdateTempDisplay Then
-            txtTempNorm.Text = Format(serverint0.NormTemper, "0.0")
-            txtTempHigh.Text = Format(serverint0.HighTemper, "0.0")
+            txtTempNorm.Text = Format(serverint0.NormTemp, "0.0")
+            txtTempHigh.Text = Format(serverint0.HighTemp, "0.0")
             UpdateTempDisplay = False
         End If
 
@@ -1237,7 +1237,7 @@ Partial Public Class LanreTec
             DataChanged = True
         Else
             'Obsolete key
-            serverint0.PostRequest(New Request(Request.CommandKind.Log, "Obsolete key in columndata change"))
+            serverint0.AddRequest(New Request(Request.CommandKind.Log, "Obsolete key in columndata change"))
         End If
 
     End Sub
@@ -1253,7 +1253,7 @@ Partial Public Class LanreTec
             SyncPending = True
         Else
             'Obsolete key
-            serverint0.PostRequest(New Request(Request.CommandKind.Log, "Obsolete key in coltagdata change"))
+            serverint0.AddRequest(New Request(Request.CommandKind.Log, "Obsolete key in coltagdata change"))
         End If
 
     End Sub
@@ -1264,7 +1264,7 @@ Partial Public Class LanreTec
             SyncPending = True
         Else
             'Obsolete key
-            serverint0.PostRequest(New Request(Request.CommandKind.Log, "Obsolete key in coltagcount change"))
+            serverint0.AddRequest(New Request(Request.CommandKind.Log, "Obsolete key in coltagcount change"))
         End If
 
     End Sub

@@ -93,10 +93,6 @@ Partial Friend NotInheritable Class OvenCommServer
         End SyncLock
     End Sub
 
-    Friend Sub PostRequest(ByVal entry As Request)
-        AddRequest(entry)
-    End Sub
-
     Friend Sub PublishData()
         'Sent from a pool thread: a client's callback may wait for the client's window, which may
         'itself be waiting for this server and so for LanreTec's window.
@@ -126,24 +122,6 @@ Partial Friend NotInheritable Class OvenCommServer
         Get
             Return _RequestLock
         End Get
-    End Property
-
-    Friend Property NormTemper As Double
-        Get
-            Return NormTemp
-        End Get
-        Set(ByVal value As Double)
-            NormTemp = value
-        End Set
-    End Property
-
-    Friend Property HighTemper As Double
-        Get
-            Return HighTemp
-        End Get
-        Set(ByVal value As Double)
-            HighTemp = value
-        End Set
     End Property
 
     Friend ReadOnly Property UiLocked As Boolean
