@@ -9,31 +9,15 @@ Friend NotInheritable Class ApplicationHost
         Return _host
     End Function
 
-    Friend Shared Function Instance() As ApplicationHost
-        Return _host
-    End Function
-
-    Friend Shared Function GetInstance() As ApplicationHost
-        Return _host
-    End Function
-
     Private Shared Function Window() As LanreTec
         Return Application.OpenForms.OfType(Of LanreTec)().First()
     End Function
 
-    'The graph's view: History, ExpertMode, ActValue
+    'What the graph (History, ExpertMode, ActValue), the parameter editor (GetMonitor, Log,
+    'CommandQueue, ResetPending, ClearPending) and the tag editor (PendingData, DataChanged,
+    'SyncPending) read and set
     Friend Function GetState() As LanreTec
         Return Window()
-    End Function
-
-    'The parameter editor's view: GetMonitor, Log, CommandQueue, ResetPending, ClearPending
-    Friend Function GetController() As LanreTec
-        Return Window()
-    End Function
-
-    'The tag editor's view: PendingData, DataChanged, SyncPending
-    Friend Function Controller() As TagEditorController
-        Return New TagEditorController(Window())
     End Function
 
     Friend NotInheritable Class Controllers
@@ -45,41 +29,6 @@ Friend NotInheritable Class ApplicationHost
         End Property
     End Class
 
-End Class
-
-''' <summary>
-''' The tag editor's view of the window.
-''' </summary>
-Friend NotInheritable Class TagEditorController
-    Private ReadOnly _window As LanreTec
-
-    Friend Sub New(ByVal window As LanreTec)
-        _window = window
-    End Sub
-
-    Friend ReadOnly Property PendingData As ParameterSet
-        Get
-            Return _window.PendingData
-        End Get
-    End Property
-
-    Friend Property DataChanged As Boolean
-        Get
-            Return _window.DataChanged
-        End Get
-        Set(ByVal value As Boolean)
-            _window.DataChanged = value
-        End Set
-    End Property
-
-    Friend Property SyncPending As Boolean
-        Get
-            Return _window.SyncPending
-        End Get
-        Set(ByVal value As Boolean)
-            _window.SyncPending = value
-        End Set
-    End Property
 End Class
 
 ''' <summary>

@@ -10,11 +10,11 @@ Friend NotInheritable Class ParameterForm
     'Reads the parameters from the regulator into the grid
     Dim row(2) As Object
     System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-    ApplicationHost.GetInstance().GetController().GetMonitor().Stop()
+    ApplicationHost.GetCurrent().GetState().GetMonitor().Stop()
     Try
-      ApplicationHost.GetInstance().GetController().Log.ReadAll()
+      ApplicationHost.GetCurrent().GetState().Log.ReadAll()
     Finally
-      ApplicationHost.GetInstance().GetController().GetMonitor().Start()
+      ApplicationHost.GetCurrent().GetState().GetMonitor().Start()
       System.Windows.Forms.Cursor.Current = Cursors.Default
     End Try
     ParmList.Rows.Clear()
@@ -22,15 +22,15 @@ Friend NotInheritable Class ParameterForm
     RemoveHandler ParmList.CellValueChanged, AddressOf ParmList_CellValueChanged
     Dim rowIndex As Integer
     ' Covers indexes 0 to GetLastIndex inclusive; registers with type code 0 are skipped.
-    For i As Integer = 0 To ApplicationHost.GetInstance().GetController().Log.Table.GetLastIndex()
-      If ApplicationHost.GetInstance().GetController().Log.Table.TypeCodes(i) <> 0 Then
+    For i As Integer = 0 To ApplicationHost.GetCurrent().GetState().Log.Table.GetLastIndex()
+      If ApplicationHost.GetCurrent().GetState().Log.Table.TypeCodes(i) <> 0 Then
         row(0) = i
-        row(1) = ApplicationHost.GetInstance().GetController().Log.Table.Names(i)
-        row(2) = CDbl(ApplicationHost.GetInstance().GetController().Log.Table.GetValue(i))
+        row(1) = ApplicationHost.GetCurrent().GetState().Log.Table.Names(i)
+        row(2) = CDbl(ApplicationHost.GetCurrent().GetState().Log.Table.GetValue(i))
         rowIndex = ParmList.Rows.Add(row)
         ' Row ReadOnly follows RegisterMap.Accesses; only editable rows get the AliceBlue value
         ' cell.
-        If ApplicationHost.GetInstance().GetController().Log.Table.Accesses(i) = RegisterMap.RegisterAccess.ReadOnly Then
+        If ApplicationHost.GetCurrent().GetState().Log.Table.Accesses(i) = RegisterMap.RegisterAccess.ReadOnly Then
           ParmList.Rows(rowIndex).ReadOnly = True
         Else
           ParmList.Rows(rowIndex).ReadOnly = False
@@ -53,7 +53,7 @@ Friend NotInheritable Class ParameterForm
     '
     'Reset the regulator
     '
-    ApplicationHost.GetInstance().GetController().ResetPending = True
+    ApplicationHost.GetCurrent().GetState().ResetPending = True
     ' The grid reloads on the first tick, 4000 ms after ResetPending is set.
     Timer1.Enabled = True
   End Sub
@@ -78,7 +78,7 @@ Friend NotInheritable Class ParameterForm
     '
     'Stuff the parameter changes into the regulator's memory
     '
-    ApplicationHost.GetInstance().GetController().ClearPending = True
+    ApplicationHost.GetCurrent().GetState().ClearPending = True
   End Sub
 
   Private Sub ParmList_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles ParmList.CellBeginEdit
@@ -99,7 +99,7 @@ Friend NotInheritable Class ParameterForm
         ' numbers, so 12.5 becomes " 12.5".
         message.Text = Str(CDbl(ParmList.Rows(e.RowIndex).Cells(StringResolver.ResolveString(1738890764)).Value))
         ParmList.Rows(e.RowIndex).Cells(StringResolver.ResolveString(1738890764)).Value = CStr(Val(message.Text))
-        ApplicationHost.GetInstance().GetController().CommandQueue.Enqueue(message)
+        ApplicationHost.GetCurrent().GetState().CommandQueue.Enqueue(message)
       Catch ex As Exception
         ' Every conversion comes before Enqueue, so a failure queues nothing; the cell gets back
         ' the value saved at CellBeginEdit.

@@ -10,18 +10,18 @@ Public Class dlgTagEditor
 
     Private Sub WriteDataButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteDataButton.Click
         Try
-            ApplicationHost.Instance().Controller().PendingData.PullDate = PrePullDateBox.Text
-            ApplicationHost.Instance().Controller().PendingData.InnerDiam = PreInnerDiamBox.Text
+            ApplicationHost.GetCurrent().GetState().PendingData.PullDate = PrePullDateBox.Text
+            ApplicationHost.GetCurrent().GetState().PendingData.InnerDiam = PreInnerDiamBox.Text
             ' OuterDiam is kept as the box value times 1000, so "1.6" is queued as 1600. The
             ' string-to-number conversion throws on non-numeric text, and the Catch below then
             ' skips every field after this one and the write.
-            ApplicationHost.Instance().Controller().PendingData.OuterDiam = PreOuterDiamBox.Text * 1000
-            ApplicationHost.Instance().Controller().PendingData.Length = PreLengthBox.Text
-            ApplicationHost.Instance().Controller().PendingData.BeadType = PreBeadTypeBox.Text
-            ApplicationHost.Instance().Controller().PendingData.BeadSize = PreBeadSizeBox.Text
-            ApplicationHost.Instance().Controller().PendingData.OperatorID = PreOperatorIdBox.Text
-            ApplicationHost.Instance().Controller().PendingData.UserLbl = PreUserLabelBox.Text
-            ApplicationHost.Instance().Controller().PendingData.UserID = PreUserIdBox.Text
+            ApplicationHost.GetCurrent().GetState().PendingData.OuterDiam = PreOuterDiamBox.Text * 1000
+            ApplicationHost.GetCurrent().GetState().PendingData.Length = PreLengthBox.Text
+            ApplicationHost.GetCurrent().GetState().PendingData.BeadType = PreBeadTypeBox.Text
+            ApplicationHost.GetCurrent().GetState().PendingData.BeadSize = PreBeadSizeBox.Text
+            ApplicationHost.GetCurrent().GetState().PendingData.OperatorID = PreOperatorIdBox.Text
+            ApplicationHost.GetCurrent().GetState().PendingData.UserLbl = PreUserLabelBox.Text
+            ApplicationHost.GetCurrent().GetState().PendingData.UserID = PreUserIdBox.Text
 
             SettingsAccess.GetSettings().Save()
         Catch ex As Exception
@@ -29,7 +29,7 @@ Public Class dlgTagEditor
             Exit Sub
         End Try
 
-        ApplicationHost.Instance().Controller().DataChanged = True
+        ApplicationHost.GetCurrent().GetState().DataChanged = True
 
     End Sub
 
@@ -52,11 +52,11 @@ Public Class dlgTagEditor
     End Sub
 
     Private Sub ClearUseDataButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearUseDataButton.Click
-        ApplicationHost.Instance().Controller().PendingData.UseCycles = 0
-        ApplicationHost.Instance().Controller().PendingData.UseMinutes = 0
-        ApplicationHost.Instance().Controller().PendingData.UseCount = 0
+        ApplicationHost.GetCurrent().GetState().PendingData.UseCycles = 0
+        ApplicationHost.GetCurrent().GetState().PendingData.UseMinutes = 0
+        ApplicationHost.GetCurrent().GetState().PendingData.UseCount = 0
         ' The counters are zeroed only in PendingData; SyncPending flags them.
-        ApplicationHost.Instance().Controller().SyncPending = True
+        ApplicationHost.GetCurrent().GetState().SyncPending = True
     End Sub
 
     Private Sub LoadPresetButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadPresetButton.Click
