@@ -1204,7 +1204,7 @@ Partial Public Class LanreTec
                 ColIdRestarted = True
                 StatusTimer.Stop()
 
-                If CInt(ColNowInRangeStatus) = 0 Then
+                If ColNowInRangeStatus = TagMonitor.TagState.no_tag Then
                     colsp.SetDataAvailable(True)
                     LedRadioButton.Checked = True
                 Else
