@@ -14,7 +14,7 @@ Partial Friend NotInheritable Class OvenCommServer
         ' unless the current ColUnique is also 0.
         _LastColUnique = 0UI
         _TCPosition = "T"c
-        _State = 0
+        _NumChanges = 0
         _CommPortOven = String.Empty
         _CommPortCol = String.Empty
     End Sub

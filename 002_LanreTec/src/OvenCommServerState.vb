@@ -14,7 +14,7 @@ Partial Friend NotInheritable Class OvenCommServer
     Private _RegOnState As Boolean
     Private _LastColUnique As UInteger
     Private _TCPosition As Char
-    Private _State As Integer
+    Private _NumChanges As Integer
     Private _CommPortOven As String
     Private _CommPortCol As String
     Private _LowerTempLimit As Double
@@ -171,7 +171,7 @@ Partial Friend NotInheritable Class OvenCommServer
 
     Friend ReadOnly Property NumChanges As Integer
         Get
-            Return _State
+            Return _NumChanges
         End Get
     End Property
 
