@@ -28,9 +28,9 @@ Public Class TagTests
     End Function
 
     ' One StatusTimer tick: a new TagMonitor over the shared sets, run once on its thread.
-    Private Function Tick(state As LanreTec.TagMonitor.TagState, Optional primary As Boolean = False, Optional secondary As Boolean = False) As LanreTec.TagEventArgs
+    Private Function Tick(state As LanreTec.TagMonitor.TagState, Optional writeColumnData As Boolean = False, Optional writeUseData As Boolean = False) As LanreTec.TagEventArgs
         Dim result As LanreTec.TagEventArgs = Nothing
-        Dim monitor As New LanreTec.TagMonitor(_counter, _current, _pending, state, primary, secondary)
+        Dim monitor As New LanreTec.TagMonitor(_counter, _current, _pending, state, writeColumnData, writeUseData)
         Dim runningInStep As Boolean
         AddHandler monitor.TagChanged, Sub(sender, e)
                                            result = e

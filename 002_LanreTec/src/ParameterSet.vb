@@ -56,7 +56,7 @@ Public NotInheritable Class ParameterSet
     UseCount = other.UseCount : UseMinutes = other.UseMinutes : UseCycles = other.UseCycles
   End Sub
 
-  Public Sub Update()
+  Public Sub Clear()
     'Clear the set
     Update(New ParameterSet With {.PullDate = String.Empty, .BeadType = String.Empty, .OperatorID = String.Empty, .UserLbl = String.Empty})
   End Sub
@@ -68,7 +68,7 @@ Public NotInheritable Class ParameterSet
     Return BitConverter.ToUInt32(b, 0)
   End Function
 
-  Public Function ProcessPrimary(counter As TagCounter, ByRef text As String) As Boolean
+  Public Function WriteColumnData(counter As TagCounter, ByRef text As String) As Boolean
     'Write the column data, blocks 3 to 17
     Dim b(59) As Byte
     Put(b, 0, 2, PullDate) : Put(b, 2, InnerDiam) : Put(b, 3, OuterDiam) : Put(b, 4, Length)
@@ -77,7 +77,7 @@ Public NotInheritable Class ParameterSet
     Return counter.WriteBlocks(3, b, text)
   End Function
 
-  Public Function ProcessSecondary(counter As TagCounter, ByRef text As String) As Boolean
+  Public Function WriteUseData(counter As TagCounter, ByRef text As String) As Boolean
     'Write the use data, blocks 18 to 20
     Dim b(11) As Byte
     Put(b, 0, UseCount) : Put(b, 1, UseMinutes) : Put(b, 2, UseCycles)

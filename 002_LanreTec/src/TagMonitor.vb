@@ -9,8 +9,8 @@ Public NotInheritable Class TagMonitor
   Private _counter As TagCounter
   Private _source As ParameterSet
   Private _target As ParameterSet
-  Private _primaryEnabled As Boolean
-  Private _secondaryEnabled As Boolean
+  Private _writeColumnData As Boolean
+  Private _writeUseData As Boolean
   Private _tagText As String
   Private _success As Boolean
 
@@ -24,15 +24,15 @@ Public NotInheritable Class TagMonitor
   ''' ByRef only lets the constructor reassign the caller's variables; the objects are shared with
   ''' the caller either way.
   ''' </summary>
-  Public Sub New(ByRef counter As TagCounter, ByRef source As ParameterSet, ByRef target As ParameterSet, state As TagState, primaryEnabled As Boolean, secondaryEnabled As Boolean)
+  Public Sub New(ByRef counter As TagCounter, ByRef source As ParameterSet, ByRef target As ParameterSet, state As TagState, writeColumnData As Boolean, writeUseData As Boolean)
     'Constructor
     _counter = counter
     _source = source
     _target = target
     _state = state
     ' state of the FSM
-    _primaryEnabled = primaryEnabled
-    _secondaryEnabled = secondaryEnabled
+    _writeColumnData = writeColumnData
+    _writeUseData = writeUseData
   End Sub
 
   Protected Overrides Sub DoWork()
@@ -59,10 +59,10 @@ Public NotInheritable Class TagMonitor
               'No
               _state = TagState.no_tag
             Else
-              If _primaryEnabled Then _success = _target.ProcessPrimary(_counter, _tagText)
-              ' With both enabled, _success keeps only the secondary result.
-              If _secondaryEnabled Then _success = _target.ProcessSecondary(_counter, _tagText)
-              If _primaryEnabled Or _secondaryEnabled Then
+              If _writeColumnData Then _success = _target.WriteColumnData(_counter, _tagText)
+              ' With both set, _success keeps only the use data's result.
+              If _writeUseData Then _success = _target.WriteUseData(_counter, _tagText)
+              If _writeColumnData Or _writeUseData Then
                 _source.Update(_counter, _tagText)
                 _target.Update(_source)
               End If
@@ -70,8 +70,8 @@ Public NotInheritable Class TagMonitor
           Else
             'Lost the tag
             _state = TagState.no_tag
-            _source.Update()
-            _target.Update()
+            _source.Clear()
+            _target.Clear()
           End If
       End Select
     Catch ex As Exception
